@@ -55,4 +55,20 @@ Partial Public Class DorviZoColorPicker
         End If
     End Sub
 
+    '/ Draws an item as its colour's swatch with a border, followed by the colour's name.
+    Private Sub DorviZoColorPicker_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        e.DrawBackground()
+        If e.Index < 0 Then Exit Sub
+        now = Color.FromName(Items(e.Index))
+        colorRect = New Rectangle(e.Bounds.Left + 2, e.Bounds.Top + 2, 22, e.Bounds.Height - 4)
+        Using swatch As New SolidBrush(now)
+            e.Graphics.FillRectangle(swatch, colorRect)
+        End Using
+        e.Graphics.DrawRectangle(borderPen, colorRect)
+        textStart = New PointF(colorRect.Right + 4, e.Bounds.Top + (e.Bounds.Height - fontColorName.Height) / 2)
+        textBrush.Color = If((e.State And DrawItemState.Selected) = DrawItemState.Selected, SystemColors.HighlightText, ForeColor)
+        e.Graphics.DrawString(CStr(Items(e.Index)), fontColorName, textBrush, textStart)
+        e.DrawFocusRectangle()
+    End Sub
+
 End Class

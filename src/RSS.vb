@@ -1,5 +1,4 @@
 Imports System.Math
-Imports System.String
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.Net

@@ -1,7 +1,7 @@
 ''' <summary>The program's art, read from the Images folder beside the program.</summary>
 Module DDImgLst
     Private Function ArtPath(ByVal Name As String) As String
-        Return IO.Path.Combine(IO.Path.Combine(Application.StartupPath, "Images"), Name)
+        Return IO.Path.Combine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"), Name)
     End Function
 
     Public Function LoadImg(ByVal Name As String) As Image

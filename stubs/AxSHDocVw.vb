@@ -40,10 +40,10 @@ Namespace Global.AxSHDocVw
             If Position < History.Count - 1 Then History.RemoveRange(Position + 1, History.Count - Position - 1)
             History.Add(URL)
             Position = History.Count - 1
-            Show(URL)
+            ShowPage(URL)
         End Sub
 
-        Friend Sub Show(ByVal URL As String)
+        Friend Sub ShowPage(ByVal URL As String)
             Text = URL
             RaiseEvent DocumentComplete(Me, New DWebBrowserEvents2_DocumentCompleteEvent(URL))
         End Sub
@@ -103,7 +103,7 @@ Namespace Global.mshtml
             Dim Target As Integer = Browser.Position + CInt(Steps)
             If Target < 0 OrElse Target >= Browser.History.Count Then Exit Sub
             Browser.Position = Target
-            Browser.Show(Browser.History(Target))
+            Browser.ShowPage(Browser.History(Target))
         End Sub
     End Class
 End Namespace

@@ -536,6 +536,8 @@ Partial Friend Class Form1
             .SelFntClr.ReloadColors()
             .SelBakClr.ReloadColors()
             .SelBorClr.ReloadColors()
+            ' The user's saved options apply when the diary loads.
+            .OptView()
 
         End With
         ComboFont.SelectedItem = "Tahoma"

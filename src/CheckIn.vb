@@ -499,6 +499,8 @@ ShowTrial:
     ''' </summary>
     Private Sub CMD2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD2.Click
         If Form1.Visible Or Form1.Tray1.Visible Then
+            ' Ends the modal dialog and enables the main window again, as hiding it does on Windows.
+            Me.DialogResult = DialogResult.Cancel
             Me.Hide()
             Form1.Timer1.Start()
         Else

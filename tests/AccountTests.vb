@@ -1,9 +1,8 @@
 ''' <summary>The login window and the main window on a user's diary.</summary>
 Public Class AccountTests
-    ''' <summary>The trial window that comes back as a diary loads: its own Cancel, then the end of its modal loop that hiding gives on Windows.</summary>
+    ''' <summary>The trial window that comes back as a diary loads: its own Cancel.</summary>
     Public Shared Sub CancelTrial(ByVal W As Form)
         DirectCast(W, CheckIn).CMD2.PerformClick()
-        W.DialogResult = DialogResult.Cancel
     End Sub
 
     ''' <summary>Creates the account through the login window's own code and logs in: the main window loads the diary.</summary>
@@ -51,6 +50,7 @@ Public Class AccountTests
                    Assert.Equal("Page: 1 of 1", Main.Label2.Text)
                    Assert.Equal("Total pages: 1", Main.Label7.Text)
                    Assert.True(Main.Visible)
+                   Assert.True(Main.Enabled)
                    Assert.False(Login.Visible)
                End Sub)
     End Sub

@@ -4,18 +4,22 @@
  * user32.dll, user32, shell32.dll and Gdi32 to it with <dllmap>.
  *   EnumWindows / GetWindowTextA: the X display's top-level windows (children of
  *     the root); hWnd is the X window id, the text _NET_WM_NAME or WM_NAME.
- *   SHGetFileInfo (SHGFI_ICON): the file's image loaded by libgdiplus, scaled to
- *     32x32 (16x16 with SHGFI_SMALLICON); hIcon is the libgdiplus image pointer.
+ *   SHGetFileInfo (SHGFI_ICON): the file (its names' case ignored, as on Windows)
+ *     loaded by libgdiplus, scaled to 32x32 (16x16 with SHGFI_SMALLICON); hIcon is
+ *     the libgdiplus image pointer.
  *   GetIconInfo: hbmColor is a clone of that image; DestroyIcon disposes one.
  *   CreateDC / GetDeviceCaps / DeleteDC: a dummy DC of 32 bits and 1 plane.
  * Build: gcc -shared -fPIC -O2 -o libddwin.so ddwin.c -lX11 -ldl
  */
 #include <X11/Xlib.h>
 #include <X11/Xatom.h>
+#include <dirent.h>
 #include <dlfcn.h>
 #include <iconv.h>
 #include <stdint.h>
 #include <string.h>
+#include <strings.h>
+#include <unistd.h>
 
 /* ---- user32: EnumWindows, GetWindowTextA ---- */
 
@@ -112,26 +116,55 @@ static int gdip(void)
     return lib != NULL;
 }
 
+/* a Windows path: '\' separates, and each name matches whatever its case on disk */
+static void unix_path(const char *path, char *real, size_t size)
+{
+    char *name, *end, keep;
+    strncpy(real, path, size - 1);
+    real[size - 1] = 0;
+    for (name = real; *name; name++)
+        if (*name == '\\')
+            *name = '/';
+    for (name = real; *name; name = end + (keep != 0)) {
+        end = name + strcspn(name, "/");
+        keep = *end;
+        *end = 0;
+        if (end > name && name > real && access(real, F_OK) != 0) {
+            name[-1] = 0;
+            DIR *dir = opendir(name - 1 == real ? "/" : real);
+            name[-1] = '/';
+            struct dirent *e;
+            while (dir && (e = readdir(dir)))
+                if (strcasecmp(e->d_name, name) == 0) {
+                    memcpy(name, e->d_name, end - name);
+                    break;
+                }
+            if (dir)
+                closedir(dir);
+        }
+        *end = keep;
+    }
+}
+
 intptr_t SHGetFileInfo(const char *path, int attrs, SHFILEINFO *psfi, int cb, int flags)
 {
     uint16_t wpath[4096];
+    char real[4096];
     void *image = NULL, *icon = NULL;
     (void)attrs; (void)cb;
     psfi->hIcon = NULL;
     if (!(flags & SHGFI_ICON) || !gdip())
         return 0;
-    /* libgdiplus takes a UTF-16 path; the program builds its paths with '\' */
+    /* libgdiplus takes a UTF-16 path */
+    unix_path(path, real, sizeof real);
     iconv_t cd = iconv_open("UTF-16LE", "UTF-8");
-    char *in = (char *)path, *out = (char *)wpath;
-    size_t inleft = strlen(path), outleft = sizeof wpath - 2;
+    char *in = real, *out = (char *)wpath;
+    size_t inleft = strlen(real), outleft = sizeof wpath - 2;
     size_t r = iconv(cd, &in, &inleft, &out, &outleft);
     iconv_close(cd);
     if (r == (size_t)-1)
         return 0;
     *(uint16_t *)out = 0;
-    for (uint16_t *p = wpath; *p; p++)
-        if (*p == '\\')
-            *p = '/';
     if (LoadImageFromFile(wpath, &image) != 0)
         return 0;
     unsigned size = (flags & SHGFI_SMALLICON) ? 16 : 32;

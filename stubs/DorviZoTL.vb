@@ -29,7 +29,7 @@ Namespace Global.DorviZo
         Public SelectedBackColor As Color = SystemColors.Highlight
         Public SelectedBorderColor As Color = SystemColors.HotTrack
         Public SelectedTextColor As Color = SystemColors.HighlightText
-        ''' <summary>False draws the list in the system's plain colours instead of the set ones.</summary>
+        ''' <summary>True: the control's own look (system colours); False: the BackColor and border and selection colours set.</summary>
         Public StylesEnabled As Boolean = True
 
         ''' <summary>Raised when SelectedNode changes, by a click or by code.</summary>
@@ -96,22 +96,22 @@ Namespace Global.DorviZo
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim G As Graphics = e.Graphics
-            G.Clear(If(StylesEnabled, BackColor, SystemColors.Window))
+            G.Clear(If(StylesEnabled, SystemColors.Window, BackColor))
             Dim Top As Integer = 0
             For Each N As DorviZoTLN In ListNodes
                 Dim H As Integer = NodeHeight(N)
                 Dim Box As New Rectangle(0, Top, Width - 1, H - 1)
-                Dim Fore As Color = If(StylesEnabled, ForeColor, SystemColors.WindowText)
+                Dim Fore As Color = ForeColor
                 If N Is Selected Then
-                    Using B As New SolidBrush(If(StylesEnabled, SelectedBackColor, SystemColors.Highlight))
+                    Using B As New SolidBrush(If(StylesEnabled, SystemColors.Highlight, SelectedBackColor))
                         G.FillRectangle(B, Box)
                     End Using
-                    Using P As New Pen(If(StylesEnabled, SelectedBorderColor, SystemColors.Highlight))
+                    Using P As New Pen(If(StylesEnabled, SystemColors.HotTrack, SelectedBorderColor))
                         G.DrawRectangle(P, Box)
                     End Using
-                    Fore = If(StylesEnabled, SelectedTextColor, SystemColors.HighlightText)
-                ElseIf StylesEnabled Then
-                    Using P As New Pen(BorderColor)
+                    Fore = SelectedTextColor
+                Else
+                    Using P As New Pen(If(StylesEnabled, SystemColors.ControlDark, BorderColor))
                         G.DrawRectangle(P, Box)
                     End Using
                 End If

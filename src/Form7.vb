@@ -563,7 +563,8 @@ Friend Class Form7
                     "CDescription=?, " & _
                     "CIcon=?" & _
                     " WHERE CName=?"
-                    ProCmd_Import.Parameters.AddWithValue("@CIcon", DPath & "\List Icons\Default.ico")
+                    ' With nothing selected, the icon shown (the content's own, IcoImgPath) is kept.
+                    ProCmd_Import.Parameters.AddWithValue("@CIcon", IIf(PBox1.Image Is Nothing, DPath & "\List Icons\Default.ico", IcoImgPath))
                 End If
             Else
                 ProCmd_Import.CommandText = "Update DDContents Set CName=?, " & _

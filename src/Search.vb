@@ -202,7 +202,7 @@ Public Class Search
             Form1.Text1.Rtf = Trim(msr("profpage".ToString))
             Form1.Label8.Text = Trim(msr("proflist".ToString))
             CurrPage = PSrch.Text
-            Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
+            Form1.Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
             ' Only the first row for this section and page is shown.
             Exit While
         End While

@@ -46,12 +46,12 @@ Public Class Contacts
             GRPToItem(NullHelp(dr("ConEmail")), RTBEMails)
             GRPToItem(NullHelp(dr("ConOther")), RTBOthers)
 
-            ' The trailing Chr(13) matches what GRPToItem produces, since the next heading follows
+            ' The trailing vbCrLf matches what GRPToItem produces, since the next heading follows
             ' without its own \par.
-            If Trim(RTBTele.Text) = "" Then RTBTele.Text = "Not Mentioned" & Chr(13)
-            If Trim(RTBCell.Text) = "" Then RTBCell.Text = "Not Mentioned" & Chr(13)
-            If Trim(RTBEMails.Text) = "" Then RTBEMails.Text = "Not Mentioned" & Chr(13)
-            If Trim(RTBOthers.Text) = "" Then RTBOthers.Text = "Not Mentioned" & Chr(13)
+            If Trim(RTBTele.Text) = "" Then RTBTele.Text = "Not Mentioned" & vbCrLf
+            If Trim(RTBCell.Text) = "" Then RTBCell.Text = "Not Mentioned" & vbCrLf
+            If Trim(RTBEMails.Text) = "" Then RTBEMails.Text = "Not Mentioned" & vbCrLf
+            If Trim(RTBOthers.Text) = "" Then RTBOthers.Text = "Not Mentioned" & vbCrLf
             Text1.Rtf = "{\rtf1\fbidis\ansi\ansicpg1256\deff0\deflang3073{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}{\colortbl ;\red255\green0\blue0;}\viewkind4\uc1\pard\ltrpar\cf1\b\f0\fs17 Birth:\cf0\par" & RTBtemp.Rtf & "\par\cf1 Relation:\cf0\par" & RTBData.Rtf & "\par\cf1 Telephone:\cf0\par" & RTBTele.Rtf & "\cf1 Cell phone:\cf0\par" & RTBCell.Rtf & "\cf1 E-Mails:\cf0\par" & RTBEMails.Rtf & "\cf1 Other info:\cf0\par" & "\pard\ltrpar" & RTBOthers.Rtf & "\b0\fs17}"
 
             If IsDBNull(dr("ConPhoto".ToString)) Then
@@ -77,7 +77,7 @@ Public Class Contacts
 
     ''' <summary>
     ''' Splits GRPStr on the five-character separator " /+/ " and appends each item to OutputStr
-    ''' followed by Chr(13). Only text that ends in a separator is emitted, so "a /+/ bc /+/ " gives
+    ''' followed by vbCrLf. Only text that ends in a separator is emitted, so "a /+/ bc /+/ " gives
     ''' "a" and "bc".
     ''' </summary>
     Private Sub GRPToItem(ByVal GRPStr As String, ByVal OutputStr As RichTextBox)
@@ -90,7 +90,7 @@ Public Class Contacts
             If Temp(0) = 0 Then Exit While
             ' InStr positions are 1-based but Select takes a 0-based start, hence the minus one.
             TempTxt.Select(Temp(1) - 1, Temp(0) - Temp(1))
-            OutputStr.Text &= TempTxt.SelectedText & Chr(13)
+            OutputStr.Text &= TempTxt.SelectedText & vbCrLf
             ' Skips the five separator characters to begin the next item.
             Temp(1) = Temp(0) + 5
         End While
@@ -201,6 +201,8 @@ Public Class Contacts
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         AddContact.Text = "Edit Contact"
         AddContact.ShowDialog()
+        ' Shows the edited contact, as renaming the selected item does on Windows.
+        List1_SelectedIndexChanged(sender, e)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

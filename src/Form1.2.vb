@@ -9,13 +9,31 @@ Partial Friend Class Form1
         Form5.Button2_Click(sender, e)
     End Sub
 
+    ' The clipboard text the clock last saw while HyperClipboard's Auto insert was on.
+    Private LastCopied As String
 
-    Private Sub Form1_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
-        ' Minimising hides the taskbar button and shows the tray icon. MenuItem2_Click undoes
-        ' both.
+    ''' <summary>
+    ''' Auto insert: on each clock tick, text newly copied to the clipboard is inserted as the tray's
+    ''' Insert does. What the clipboard holds when Auto insert goes on is only noted.
+    ''' </summary>
+    Private Sub AutoInsert_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If HyperAutoInsert = 0 Then
+            LastCopied = Nothing
+        ElseIf LastCopied IsNot Nothing AndAlso Clipboard.ContainsText() AndAlso Clipboard.GetText() <> LastCopied Then
+            LastCopied = Clipboard.GetText()
+            MenuItem3_Click(sender, e)
+        Else
+            LastCopied = Clipboard.GetText()
+        End If
+    End Sub
+
+
+    Private Sub Form1_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate, MyBase.Resize
+        ' Minimising shows the tray icon; Mono raises Resize, not Deactivate, on minimising. Mono
+        ' remakes the window on a change of ShowInTaskbar, which runs Form1_Load again, and cannot
+        ' show a tray icon again once it was hidden, so the taskbar button and the icon stay.
         If Me.WindowState = FormWindowState.Minimized Then
             Tray1.Visible = True
-            ShowInTaskbar = False
         End If
     End Sub
 
@@ -32,9 +50,7 @@ Partial Friend Class Form1
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
-        ' Reverses Form1_Deactivate's tray state before restoring the window.
-        Tray1.Visible = False
-        ShowInTaskbar = True
+        ' Restores the window; the tray icon stays (see Form1_Deactivate).
         WindowState = FormWindowState.Normal
         Refresh()
     End Sub

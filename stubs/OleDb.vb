@@ -223,8 +223,9 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbCommandBuilder
         Private Builder As SqliteCommandBuilder
 
+        ''' <summary>Like OleDb's, a builder made on no adapter yet builds nothing.</summary>
         Public Sub New(ByVal Adapter As OleDbDataAdapter)
-            Builder = New SqliteCommandBuilder(Adapter.Adapter)
+            If Adapter IsNot Nothing Then Builder = New SqliteCommandBuilder(Adapter.Adapter)
         End Sub
     End Class
 End Namespace

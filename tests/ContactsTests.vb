@@ -24,7 +24,6 @@ Public Class ContactsTests
     ''' <summary>Closes the main window, so that the next login on this thread loads a diary again, and lets the trial window be answered again.</summary>
     Friend Shared Sub LogOut(ByVal Main As Form1)
         Main.Close()
-        DigitalDiary.My.MyProject.Forms.CheckIn.Tag = Nothing
     End Sub
 
     <Fact>

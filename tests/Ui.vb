@@ -27,22 +27,29 @@ Public Module Ui
         Work()
     End Sub
 
-    ''' <summary>Clears the recorded messages and pending answers.</summary>
+    ' The windows answered while they are shown.
+    Private Answered As New HashSet(Of Form)
+
+    ''' <summary>Closes what an earlier test left open and clears the recorded messages and pending answers.</summary>
     Public Sub Reset()
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            F.Close()
+        Next
         Answers.Clear()
         Messages.Clear()
         Dialogs.Clear()
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        Answered.RemoveWhere(Function(F) Not F.Visible)
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not F.Visible OrElse F.Tag Is "answered" Then Continue For
+            If Not F.Visible OrElse Answered.Contains(F) Then Continue For
             If F.GetType().Name = "MessageBoxForm" Then
-                F.Tag = "answered"
+                Answered.Add(F)
                 Messages.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)))
                 F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
             ElseIf F.Modal AndAlso Dialogs.ContainsKey(F.GetType().Name) Then
-                F.Tag = "answered"
+                Answered.Add(F)
                 Dim Act As Action(Of Form) = Dialogs(F.GetType().Name)
                 Dialogs.Remove(F.GetType().Name)
                 Act(F)

@@ -270,7 +270,7 @@ Friend Class Form6
                 AccComm.Parameters.Clear()
                 AccComm.Connection.Close()
                 'Rename the database
-                Rename(DPath & "\DATA\" & UCase(UserRecog) & ".DAT", DPath & "\DATA\" & UCase(Trim(Text1.Text)) & ".DAT")
+                Rename(DPath & "\Data\" & UCase(UserRecog) & ".DAT", DPath & "\Data\" & UCase(Trim(Text1.Text)) & ".DAT")
                 UserRecog = UCase(Trim(Text1.Text)) 'Assign the new user name
                 Form1.Label5.Text = "User: " & UserRecog 'Write the new user name
                 ProConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;DATA SOURCE=" & DPath & "\Data\" & UserRecog & ".DAT;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;") 'Connect to the database
@@ -313,7 +313,7 @@ Friend Class Form6
                 'Close the account file
                 AccConn.Close()
                 'Kill the data base file
-                Kill(DPath & "\DATA\" & UCase(UserRecog) & ".DAT")
+                Kill(DPath & "\Data\" & UCase(UserRecog) & ".DAT")
                 'Delete account record from the account file
                 AccComm.Parameters.Clear()
                 AccComm.CommandText = "Delete From DDAcc WHERE DDuser=?"

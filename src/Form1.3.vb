@@ -5,6 +5,9 @@ Partial Friend Class Form1
 
     ' The address of the product's web page (Visit homepage, Check for updates).
     Public Const HomePage As String = "https://www.example.com/digitaldiary/"
+    ' The system's opener of addresses and files (Mono's Process.Start of an address or a
+    ' document does not hand it on).
+    Public Const Opener As String = "xdg-open"
     ' The separate Upgrader program, beside this one.
     Public Const UpgraderProgram As String = "Upgrader.exe"
 
@@ -309,7 +312,7 @@ Partial Friend Class Form1
 
     ' Check for updates.
     Private Sub Button5_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button5.LinkClicked
-        System.Diagnostics.Process.Start(HomePage)
+        System.Diagnostics.Process.Start(Opener, HomePage)
     End Sub
 
     Private Sub UpdateMenuItem_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles UpdateMenuItem.Click
@@ -317,12 +320,12 @@ Partial Friend Class Form1
     End Sub
 
     Private Sub VisitMenuItem_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles VisitMenuItem.Click
-        System.Diagnostics.Process.Start(HomePage)
+        System.Diagnostics.Process.Start(Opener, HomePage)
     End Sub
 
     ' Upgrader: the separate program, handed to the system to open.
     Private Sub Button14_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button14.LinkClicked
-        System.Diagnostics.Process.Start(IO.Path.Combine(DPath, UpgraderProgram))
+        System.Diagnostics.Process.Start(Opener, """" & IO.Path.Combine(DPath, UpgraderProgram) & """")
     End Sub
 
     Private Sub UpgraderMenuItem_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles UpgraderMenuItem.Click
@@ -341,6 +344,8 @@ Partial Friend Class Form1
     ' Switch user: the main window closes and the login window comes back.
     Private Sub Command5_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Command5.LinkClicked
         Timer1.Stop()
+        ' Options was made on this user's diary: the next user gets a new one.
+        Form6.Dispose()
         Form2.Show()
         Me.Close()
     End Sub

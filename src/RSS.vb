@@ -102,9 +102,13 @@ Public Class RSS
             If ItemStart(0) = 0 Then
                 Exit Sub
             End If
+            ' The item ends at its "</item>": a tag after it belongs to another item.
+            ItemStart(1) = InStr(ItemStart(0), RSSTxt.Text, "</item>")
+            RSSLink = ""
+            RSSDate = ""
 
             LinkTag(0) = InStr(ItemStart(0), RSSTxt.Text, "<link>") + 5
-            If LinkTag(0) = 5 Then
+            If LinkTag(0) = 5 Or LinkTag(0) > ItemStart(1) Then
                 GoTo 1
             End If
             LinkTag(1) = InStr(LinkTag(0), RSSTxt.Text, "</link>") - 1
@@ -112,7 +116,7 @@ Public Class RSS
             RSSLink = RSSTxt.SelectedText
 
 1:          DateTag(0) = InStr(ItemStart(0), RSSTxt.Text, "<pubDate>") + 8
-            If DateTag(0) = 8 Then
+            If DateTag(0) = 8 Or DateTag(0) > ItemStart(1) Then
                 GoTo 2
             End If
             DateTag(1) = InStr(DateTag(0), RSSTxt.Text, "</pubDate>") - 1
@@ -120,7 +124,7 @@ Public Class RSS
             RSSDate = "Date: " & WebUtility.HtmlEncode(RSSTxt.SelectedText)
 
 2:          DescTag(0) = InStr(ItemStart(0), RSSTxt.Text, "<description>") + 12
-            If DescTag(0) = 12 Then
+            If DescTag(0) = 12 Or DescTag(0) > ItemStart(1) Then
                 RSSDesc = "No Description found."
             Else
                 DescTag(1) = InStr(DescTag(0), RSSTxt.Text, "</description>") - 1

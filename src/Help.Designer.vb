@@ -66,6 +66,7 @@ Partial Class Help
         Me.Text1.Size = New System.Drawing.Size(100, 35)
         Me.Text1.TabIndex = 2
         Me.Text1.Text = ""
+        Me.Text1.WordWrap = False
         '
         'Panel2
         '

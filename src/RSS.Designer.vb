@@ -152,6 +152,7 @@ Partial Class RSS
         Me.RSSFile.Size = New System.Drawing.Size(96, 24)
         Me.RSSFile.TabIndex = 111
         Me.RSSFile.Text = "RSS File"
+        Me.RSSFile.WordWrap = False
         '
         'Label4
         '

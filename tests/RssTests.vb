@@ -1,0 +1,80 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>The RSS window: a feed's items, an item's page, its link and the history.</summary>
+Public Class RssTests
+    Private Shared Function Item(ByVal Title As String, ByVal Rest As String) As String
+        Return "<item><title>" & Title & "</title>" & Rest & "</item>"
+    End Function
+
+    Private Shared ReadOnly Property Page() As String
+        Get
+            Return File.ReadAllText(Path.Combine(Diary.Folder, "Data/RSS/Temp.htm"))
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub AFeedAddedInOptionsIsFetchedAndAnItemShowsItsPageAndLink()
+        Ui.Reset()
+        Ui.Run(Sub()
+                   UiSteps.Fresh()
+                   Diary.NewFolder()
+                   Dim Main As Form1 = AccountTests.LogIn("alice", "pw")
+                   Dim Feed As String = Path.Combine(Diary.Folder, "feed.xml")
+                   File.WriteAllText(Feed, "<rss><channel><title>News</title>" &
+                       Item("First", "<link>http://127.0.0.1/1</link><pubDate>Mon, 14 Dec 2026</pubDate><description>First.</description>") &
+                       Item("Second", "<link>http://127.0.0.1/2</link><pubDate>Tue, 15 Dec 2026</pubDate><description>Second.</description>") &
+                       Item("Third", "<link>http://127.0.0.1/3</link><pubDate>Wed, 16 Dec 2026</pubDate><description>Third.</description>") &
+                       "</channel></rss>")
+                   Dim O As Form6 = DigitalDiary.My.MyProject.Forms.Form6
+                   O.Show()
+                   O.RSSTitTxt.Text = "News"
+                   O.RSSLnkTxt.Text = Feed
+                   Ui.Invoke(O, "Button1_Click")
+                   O.Hide()
+
+                   Ui.Invoke(Main, "Button17_LinkClicked")
+                   Dim Window As RSS = DigitalDiary.My.MyProject.Forms.RSS
+                   Window.List1.SelectedItem = "News"
+                   CType(GetType(RSS).GetField("RSSThread", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window), Threading.Thread).Join()
+                   Assert.Equal({"First", "Second", "Third"}, Window.List2.Items.Cast(Of String).ToArray())
+
+                   Window.List2.SelectedItem = "Second"
+                   Assert.Contains("Date: Tue, 15 Dec 2026", Page)
+                   Assert.Contains(">Second<", Page)
+                   Assert.Contains("<td>Second.</td>", Page)
+                   Dim Temp As String = Window.RSSPage.LocationURL
+                   Ui.Invoke(Window, "Button2_Click")
+                   Assert.Equal("http://127.0.0.1/2", Window.RSSPage.LocationURL)
+                   Ui.Invoke(Window, "BBack_Click")
+                   Assert.Equal(Temp, Window.RSSPage.LocationURL)
+                   Ui.Invoke(Window, "BForward_Click")
+                   Assert.Equal("http://127.0.0.1/2", Window.RSSPage.LocationURL)
+                   UiSteps.Fresh()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnItemWithoutLinkDateOrDescriptionTakesNoneFromAnotherItem()
+        Ui.Reset()
+        Ui.Run(Sub()
+                   UiSteps.Fresh()
+                   Diary.NewFolder()
+                   AccountTests.LogIn("alice", "pw")
+                   Dim Window As New RSS
+                   Window.Show()
+                   Window.RSSTxt.Text = "<rss><channel>" & Item("Full", "<link>http://127.0.0.1/full</link><pubDate>Mon, 14 Dec 2026</pubDate><description>Full text.</description>") &
+                       Item("Bare", "") & Item("Next", "<link>http://127.0.0.1/next</link><pubDate>Tue, 15 Dec 2026</pubDate><description>Next text.</description>") & "</channel></rss>"
+                   Window.RSSGetItems()
+                   Window.List2.SelectedItem = "Full"
+                   Window.List2.SelectedItem = "Bare"
+                   Assert.Contains(">Bare<", Page)
+                   Assert.Contains("<td>No Description found.</td>", Page)
+                   Assert.DoesNotContain("Date:", Page)
+                   Ui.Invoke(Window, "Button2_Click")
+                   Assert.Equal("", Window.RSSPage.LocationURL)
+                   Window.Close()
+                   UiSteps.Fresh()
+               End Sub)
+    End Sub
+End Class

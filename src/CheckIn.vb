@@ -556,7 +556,7 @@ ShowTrial:
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.SendToBack()
-        System.Diagnostics.Process.Start("https://www.regnow.com/softsell/nph-softsell.cgi?item=11923-2")
+        System.Diagnostics.Process.Start(Form1.Opener, "https://www.regnow.com/softsell/nph-softsell.cgi?item=11923-2")
     End Sub
 
     ''' <summary>

@@ -26,6 +26,11 @@ Public Class PaperRTF
         End Set
     End Property
 
+    ''' <summary>Writes the page to a file; as rich text it is the page's Rtf above, alignment kept.</summary>
+    Public Shadows Sub SaveFile(ByVal Path As String, ByVal FileType As RichTextBoxStreamType)
+        If FileType = RichTextBoxStreamType.RichText Then IO.File.WriteAllText(Path, Rtf) Else MyBase.SaveFile(Path, FileType)
+    End Sub
+
     ''' <summary>
     ''' Mono's SelectionFont and SelectionColor read a selection length that Select sets but the mouse and
     ''' the keys do not; it is set here for every selection, so they read the selected text.
@@ -44,8 +49,8 @@ Public Class PaperRTF
     End Sub
 
     ''' <summary>
-    ''' Changes the font of each character of the selection, so what is not changed stays as it was where
-    ''' the selection mixes fonts (SelectionFont is then Nothing).
+    ''' Changes the font of each run of one font in the selection, so what is not changed stays as it was
+    ''' where the selection mixes fonts (SelectionFont is then Nothing).
     ''' </summary>
     Private Sub ChangeFont(ByVal Change As Func(Of Font, Font))
         If SelectionFont IsNot Nothing Then
@@ -54,9 +59,20 @@ Public Class PaperRTF
         End If
         Dim Start As Integer = SelectionStart
         Dim Length As Integer = SelectionLength
-        For At As Integer = Start To Start + Length - 1
-            [Select](At, 1)
-            SelectionFont = Change(SelectionFont)
+        Dim RunStart As Integer = Start
+        Dim RunFont As Font = Nothing
+        For At As Integer = Start To Start + Length
+            Dim CharFont As Font = Nothing
+            If At < Start + Length Then
+                [Select](At, 1)
+                CharFont = SelectionFont
+            End If
+            If At > Start AndAlso Not RunFont.Equals(CharFont) Then
+                [Select](RunStart, At - RunStart)
+                SelectionFont = Change(RunFont)
+                RunStart = At
+            End If
+            If At = RunStart Then RunFont = CharFont
         Next
         [Select](Start, Length)
     End Sub

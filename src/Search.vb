@@ -67,7 +67,7 @@ Public Class Search
             CSrch.Items.Clear()
             PSrch.Items.Clear()
 
-            Dim TRTF As New RichTextBox
+            Dim TRTF As New PaperRTF
 
             ProConn.Open()
             If CheckBox3.Checked = True Then

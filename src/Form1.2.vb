@@ -121,9 +121,9 @@ Partial Friend Class Form1
             FontS.Value = Text1.SelectionFont.Size
             ComboFont.SelectedItem = Text1.SelectionFont.Name
             FColorPick.SelectedItem = Text1.SelectionColor.Name
-            AllowSender = True
         Catch
         End Try
+        AllowSender = True
     End Sub
 
     Private Sub FontS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontS.ValueChanged

@@ -55,20 +55,22 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub AStyleFollowsTheFirstCharacterOfAMixedSelectionAndRegularClearsThem()
+    Public Sub AMixedSelectionTakesAStyleOrASizeRunByRunAndRegularClearsTheStyles()
         ContentsTests.OnDiary("gil", Sub(Main)
                                          Format(Main)
                                          Main.Text1.Select(0, 9)
                                          Ui.Invoke(Main, "BoldButt_LinkClicked")
+                                         Main.FontS.Value = 20
                                          Main.Text1.Select(0, 5)
                                          Assert.Equal(FontStyle.Bold, Main.Text1.SelectionFont.Style)
+                                         Assert.Equal(20D, Main.FontS.Value)
                                          Main.Text1.Select(6, 3)
                                          Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Main.Text1.SelectionFont.Style)
+                                         Assert.Equal(20D, Main.FontS.Value)
                                          Main.Text1.Select(0, 9)
                                          Ui.Invoke(Main, "RegularButt_LinkClicked")
                                          Main.Text1.Select(6, 3)
                                          Assert.Equal(FontStyle.Regular, Main.Text1.SelectionFont.Style)
-                                         Assert.Equal(14.0F, Main.Text1.SelectionFont.Size)
                                      End Sub)
     End Sub
 

@@ -8,7 +8,7 @@ Public Class PaperRTF
     ''' </summary>
     Public Shadows Property Rtf() As String
         Get
-            Dim Paragraphs() As String = Split(MyBase.Rtf, "\par" & vbLf)
+            Dim Paragraphs() As String = System.Text.RegularExpressions.Regex.Split(MyBase.Rtf, "(?<!\\)\\par\n")
             Dim Start As Integer = SelectionStart
             Dim Length As Integer = SelectionLength
             Dim At As Integer = 0
@@ -132,6 +132,7 @@ Public Class PaperRTF
             Dim Format As Reflection.MethodInfo = Doc.GetType().GetMethods(Flags).First(Function(M) M.Name = "FormatText" AndAlso M.GetParameters().Length = 8)
             ' FormatText(start line, start, end line, end, font, colour, background, FormatSpecified.BackColor)
             Format.Invoke(Doc, New Object() {Marks(0), Marks(1), Marks(2), Marks(3), Nothing, Color.Empty, value, [Enum].ToObject(Format.GetParameters()(7).ParameterType, 2)})
+            ' The selection is marked again on the split text, and the text laid out again.
             Dim Start As Integer = SelectionStart
             Dim Length As Integer = SelectionLength
             [Select](0, 0)

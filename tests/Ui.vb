@@ -27,7 +27,7 @@ Public Module Ui
         Work()
     End Sub
 
-    ' The windows answered while they are shown.
+    ' The message boxes answered while they are shown.
     Private Answered As New HashSet(Of Form)
 
     ''' <summary>Closes what an earlier test left open and clears the recorded messages and pending answers.</summary>
@@ -49,7 +49,6 @@ Public Module Ui
                 Messages.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)))
                 F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
             ElseIf F.Modal AndAlso Dialogs.ContainsKey(F.GetType().Name) Then
-                Answered.Add(F)
                 Dim Act As Action(Of Form) = Dialogs(F.GetType().Name)
                 Dialogs.Remove(F.GetType().Name)
                 Act(F)

@@ -49,6 +49,17 @@ Module DDGlobals
     Public WithEvents RecoContext As SpeechLib.SpSharedRecoContext
     Public Grammar As SpeechLib.ISpeechRecoGrammar
 
+    ' Runs a statement on the given database with its values bound in order.
+    Public Sub Execute(ByVal Conn As OleDbConnection, ByVal SQL As String, ByVal ParamArray Values() As Object)
+        Dim Cmd As New OleDbCommand(SQL, Conn)
+        For Each Value As Object In Values
+            Cmd.Parameters.AddWithValue("?", Value)
+        Next
+        Conn.Open()
+        Cmd.ExecuteNonQuery()
+        Conn.Close()
+    End Sub
+
     ''' <summary>Fills the main window's content list from DDContents, with each content's icon.</summary>
     Public Sub AddCntnt()
         ProConn.Open()

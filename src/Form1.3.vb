@@ -83,17 +83,6 @@ Partial Friend Class Form1
         ShowPage()
     End Sub
 
-    ' Runs a statement on the diary with its values bound in order.
-    Private Sub ProExecute(ByVal SQL As String, ByVal ParamArray Values() As Object)
-        Dim Cmd As New OleDbCommand(SQL, ProConn)
-        For Each Value As Object In Values
-            Cmd.Parameters.AddWithValue("?", Value)
-        Next
-        ProConn.Open()
-        Cmd.ExecuteNonQuery()
-        ProConn.Close()
-    End Sub
-
     ' Next page.
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles Command1.Click
         If CurrPage >= MaxCntntPgs Then Exit Sub
@@ -119,7 +108,7 @@ Partial Friend Class Form1
     ' New page: a page after the last one of the content, opened.
     Private Sub Command7_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Command7.LinkClicked
         GetMaxCntnPgs(Label8.Text)
-        ProExecute("Insert Into DDPro (lastupd,profpage,proflist,pageno) Values (?, ?, ?, ?)", "Last update: " & Format(Now, "M/d/yyyy h:mm tt"), "", Label8.Text, CStr(MaxCntntPgs + 1))
+        Execute(ProConn, "Insert Into DDPro (lastupd,profpage,proflist,pageno) Values (?, ?, ?, ?)", "Last update: " & Format(Now, "M/d/yyyy h:mm tt"), "", Label8.Text, CStr(MaxCntntPgs + 1))
         CurrPage = MaxCntntPgs + 1
         GetMaxCntnPgs(Label8.Text)
         ShowPage()
@@ -132,11 +121,11 @@ Partial Friend Class Form1
         If MsgBox("Are you sure you want to delete this page?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete page") <> MsgBoxResult.Yes Then Exit Sub
         GetMaxCntnPgs(Label8.Text)
         If MaxCntntPgs <= 1 Then
-            ProExecute("Update DDPro Set lastupd=?, profpage=? WHERE proflist=? AND pageno=?", "Last update: " & Format(Now, "M/d/yyyy h:mm tt"), "", Label8.Text, CStr(CurrPage))
+            Execute(ProConn, "Update DDPro Set lastupd=?, profpage=? WHERE proflist=? AND pageno=?", "Last update: " & Format(Now, "M/d/yyyy h:mm tt"), "", Label8.Text, CStr(CurrPage))
         Else
-            ProExecute("Delete From DDPro WHERE proflist=? AND pageno=?", Label8.Text, CStr(CurrPage))
+            Execute(ProConn, "Delete From DDPro WHERE proflist=? AND pageno=?", Label8.Text, CStr(CurrPage))
             For Page As Integer = CurrPage + 1 To MaxCntntPgs
-                ProExecute("Update DDPro Set pageno=? WHERE proflist=? AND pageno=?", CStr(Page - 1), Label8.Text, CStr(Page))
+                Execute(ProConn, "Update DDPro Set pageno=? WHERE proflist=? AND pageno=?", CStr(Page - 1), Label8.Text, CStr(Page))
             Next
             If CurrPage >= MaxCntntPgs Then CurrPage = MaxCntntPgs - 1
             GetMaxCntnPgs(Label8.Text)
@@ -232,8 +221,8 @@ Partial Friend Class Form1
             Exit Sub
         End If
         If MsgBox("Are you sure you want to delete the content """ & Label8.Text & """ and all its pages?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete content") <> MsgBoxResult.Yes Then Exit Sub
-        ProExecute("Delete From DDContents WHERE CName=?", Label8.Text)
-        ProExecute("Delete From DDPro WHERE proflist=?", Label8.Text)
+        Execute(ProConn, "Delete From DDContents WHERE CName=?", Label8.Text)
+        Execute(ProConn, "Delete From DDPro WHERE proflist=?", Label8.Text)
         ConList.Nodes.Remove(ConList.SelectedNode)
         ConList.SelectedNode = ConList.Nodes(0)
         ConList.Refresh()

@@ -10,16 +10,6 @@ Public Class Form2
         Me.Icon = DDImgLst.LoadIco("DD.ico")
     End Sub
 
-    ' Runs a statement on the given database with its values bound in order.
-    Private Shared Sub Execute(ByVal Conn As OleDbConnection, ByVal SQL As String, ByVal ParamArray Values() As Object)
-        Dim Cmd As New OleDbCommand(SQL, Conn)
-        For Each Value As Object In Values
-            Cmd.Parameters.AddWithValue("?", Value)
-        Next
-        Conn.Open()
-        Cmd.ExecuteNonQuery()
-        Conn.Close()
-    End Sub
 
     ' The password of an account, or Nothing when there is no such account.
     Private Shared Function AccountPassword(ByVal User As String) As String

@@ -26,16 +26,21 @@ Public Class JetRulesTests
         End While
     End Function
 
+    ' A fresh program folder with one account made by the login window.
+    Private Shared Sub NewAccount(ByVal User As String)
+        Global.DigitalDiary.Tests.Diary.NewFolder()
+        Dim Window As Form2 = DigitalDiary.My.MyProject.Forms.Form2
+        Window.NewUserTxt.Text = User
+        Window.NewPassTxt.Text = "pw"
+        Window.ConfirmTxt.Text = "pw"
+        Ui.Invoke(Window, "NewButt_Click")
+    End Sub
+
     <Fact>
     Public Sub PositionalParametersCaseAndAMissingFile()
         Ui.Reset()
         Ui.Run(Sub()
-                   Global.DigitalDiary.Tests.Diary.NewFolder()
-                   Dim Window As Form2 = DigitalDiary.My.MyProject.Forms.Form2
-                   Window.NewUserTxt.Text = "carol"
-                   Window.NewPassTxt.Text = "pw"
-                   Window.ConfirmTxt.Text = "pw"
-                   Ui.Invoke(Window, "NewButt_Click")
+                   NewAccount("carol")
                    Dim Conn As Object = Diary("CAROL")
 
                    ' Command12's save: named parameters bound in the order of the "?" marks.
@@ -62,12 +67,7 @@ Public Class JetRulesTests
     Public Sub TheCommandBuilderWritesTheChangedRowBack()
         Ui.Reset()
         Ui.Run(Sub()
-                   Global.DigitalDiary.Tests.Diary.NewFolder()
-                   Dim Window As Form2 = DigitalDiary.My.MyProject.Forms.Form2
-                   Window.NewUserTxt.Text = "dave"
-                   Window.NewPassTxt.Text = "pw"
-                   Window.ConfirmTxt.Text = "pw"
-                   Ui.Invoke(Window, "NewButt_Click")
+                   NewAccount("dave")
                    ' As Form6 keeps the account photo: fill, find by the key, change, update.
                    Dim AccDA As Object = OleDb("OleDbDataAdapter", "select * from DDAcc", AccConn)
                    Dim AccCB As Object = OleDb("OleDbCommandBuilder", AccDA)

@@ -14,17 +14,21 @@ Partial Friend Class Form1
 
     ''' <summary>
     ''' Auto insert: on each clock tick, text newly copied to the clipboard is inserted as the tray's
-    ''' Insert does. What the clipboard holds when Auto insert goes on is only noted.
+    ''' Insert does. What the clipboard holds when Auto insert goes on is only noted. A tick that
+    ''' cannot read the clipboard does nothing, as Insert's own catch does.
     ''' </summary>
     Private Sub AutoInsert_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If HyperAutoInsert = 0 Then
-            LastCopied = Nothing
-        ElseIf LastCopied IsNot Nothing AndAlso Clipboard.ContainsText() AndAlso Clipboard.GetText() <> LastCopied Then
-            LastCopied = Clipboard.GetText()
-            MenuItem3_Click(sender, e)
-        Else
-            LastCopied = Clipboard.GetText()
-        End If
+        Try
+            If HyperAutoInsert = 0 Then
+                LastCopied = Nothing
+            ElseIf LastCopied IsNot Nothing AndAlso Clipboard.ContainsText() AndAlso Clipboard.GetText() <> LastCopied Then
+                LastCopied = Clipboard.GetText()
+                MenuItem3_Click(sender, e)
+            Else
+                LastCopied = Clipboard.GetText()
+            End If
+        Catch
+        End Try
     End Sub
 
 

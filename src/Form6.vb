@@ -631,6 +631,8 @@ Friend Class Form6
             GalleryPic.BackgroundImage = DDImgLst.LoadImg("DBEmpty.jpg")
         Else
             GalleryLst.SelectedIndex = 0
+            Button6.Enabled = True
+            Button24.Enabled = True
         End If
     End Sub
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click

@@ -203,6 +203,7 @@ Public Class Search
             Form1.Label8.Text = Trim(msr("proflist".ToString))
             CurrPage = PSrch.Text
             Form1.Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
+            Form1.EnableNexPre()
             ' Only the first row for this section and page is shown.
             Exit While
         End While

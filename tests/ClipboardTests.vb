@@ -23,6 +23,14 @@ Public Class ClipboardTests
                    Ui.Invoke(Main, "AutoInsert_Tick")
                    Ui.Invoke(Main, "AutoInsert_Tick")
                    Assert.Equal(New Object() {"note two"}, Keeper.List1.Items.Cast(Of Object).ToArray())
+
+                   ' Another program copies: Mono cannot read the clipboard then; the tick does
+                   ' nothing, and a later copy still goes in.
+                   Diagnostics.Process.Start("sh", "-c ""printf elsewhere | xclip -selection clipboard""").WaitForExit()
+                   Ui.Invoke(Main, "AutoInsert_Tick")
+                   Clipboard.SetText("note three")
+                   Ui.Invoke(Main, "AutoInsert_Tick")
+                   Assert.Equal(New Object() {"note two", "note three"}, Keeper.List1.Items.Cast(Of Object).ToArray())
                    Keeper.Check1.Checked = False
                    Keeper.Close()
                    HCBList.Items.Clear()

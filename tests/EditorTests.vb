@@ -116,6 +116,7 @@ Public Class EditorTests
                                          Assert.Equal("Found result 1 of 2", S.Rslt.Text)
                                          Assert.Equal("My diary", Main.Label8.Text)
                                          Assert.Equal("Page: 1 of 2", Main.Label2.Text)
+                                         Assert.True(Main.NextPageMenuItem.Enabled And Not Main.PreviousPageMenuItem.Enabled)
                                          Assert.True(Yellow(Main) > 0)
                                          Ui.Invoke(S, "Button1_Click")
                                          Assert.Equal("A big job", Main.Text1.Text)

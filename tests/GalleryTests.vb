@@ -45,11 +45,18 @@ Public Class GalleryTests
                    Ui.Invoke(O, "Button22_Click")
                    O.GalleryTxt.Text = "Green"
                    Ui.Invoke(O, "Button23_Click")
+                   ' Options opened again lists the pictures with Save and Delete on.
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   O.Close()
+                   O = DigitalDiary.My.MyProject.Forms.Form6
+                   O.Show()
+                   Assert.True(O.Button6.Enabled And O.Button24.Enabled)
+                   O.GalleryLst.SelectedItem = "Green"
                    O.GalleryTxt.Text = "Lime"
                    Ui.Invoke(O, "Button6_Click")
                    O.GalleryLst.SelectedItem = "Red"
                    Ui.Invoke(O, "Button24_Click")
-                   Assert.Equal({"You must enter a title for the file which will be in the gallery.", "This title is already taken."}, Ui.Messages.ToArray())
+                   Assert.Equal({"You must enter a title for the file which will be in the gallery.", "This title is already taken.", "Do you want to save changes?"}, Ui.Messages.ToArray())
                    Assert.Equal({"Lime"}, UiSteps.Query("ALICE.DAT", "SELECT GalTit FROM DDGallery").ToArray())
 
                    Ui.Invoke(Main, "Button16_LinkClicked")

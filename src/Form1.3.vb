@@ -151,9 +151,10 @@ Partial Friend Class Form1
         PrintButt_LinkClicked(sender, e)
     End Sub
 
-    ' Index of the pages.
+    ' Index of the pages. The dialogs are shown owned by this window: with no window active, Mono
+    ' keeps a dialog's last owner, which after Switch user is a closed main window.
     Private Sub Button2_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button2.LinkClicked
-        Index.ShowDialog()
+        Index.ShowDialog(Me)
     End Sub
 
     ' Search.
@@ -194,7 +195,7 @@ Partial Friend Class Form1
                     .PBox1.Image = ConList.SelectedNode.Image
                 End If
             End If
-            .ShowDialog()
+            .ShowDialog(Me)
         End With
         If ConList.SelectedNode IsNot Nothing Then Label8.Text = ConList.SelectedNode.Text
     End Sub
@@ -236,7 +237,7 @@ Partial Friend Class Form1
 
     ' Options.
     Private Sub Command8_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Command8.LinkClicked
-        Form6.ShowDialog()
+        Form6.ShowDialog(Me)
     End Sub
 
     Private Sub OptionsMenuItem_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles OptionsMenuItem.Click
@@ -245,7 +246,7 @@ Partial Friend Class Form1
 
     ' Reminders.
     Private Sub Button12_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button12.LinkClicked
-        Reminder.ShowDialog()
+        Reminder.ShowDialog(Me)
     End Sub
 
     ' HyperClipboard.
@@ -260,7 +261,7 @@ Partial Friend Class Form1
 
     ' Contacts.
     Private Sub Button15_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button15.LinkClicked
-        Contacts.ShowDialog()
+        Contacts.ShowDialog(Me)
     End Sub
 
     ' Gallery.
@@ -323,7 +324,7 @@ Partial Friend Class Form1
 
     ' Register: the registration window.
     Private Sub Button6_LinkClicked(ByVal sender As System.Object, ByVal A As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Button6.LinkClicked
-        If CheckIn.Visible = False Then CheckIn.ShowDialog()
+        If CheckIn.Visible = False Then CheckIn.ShowDialog(Me)
     End Sub
 
     Private Sub RegisterMenuItem_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles RegisterMenuItem.Click, MenuItem5.Click

@@ -18,10 +18,11 @@ Public Class ContentsTests
                End Sub)
     End Sub
 
-    ''' <summary>Closes this thread's main window and trial window, so a login meets fresh ones as at a program start.</summary>
+    ''' <summary>Closes this thread's main window, trial window and content window, so a login meets fresh ones as at a program start.</summary>
     Private Shared Sub CloseWindows()
         DigitalDiary.My.MyProject.Forms.Form1.Close()
         DigitalDiary.My.MyProject.Forms.CheckIn.Dispose()
+        Form7.DefInstance.Dispose()
     End Sub
 
     ''' <summary>What Form7 shows when it opens, then the name and description typed and OK pressed.</summary>
@@ -126,6 +127,40 @@ Public Class ContentsTests
                            Assert.Equal("one", Main.Text1.Text)
                            Assert.Equal("Page: 1 of 2", Main.Label2.Text)
                            Assert.Equal(New String() {"1", "2"}, Rows("dan", "SELECT pageno FROM DDPro WHERE proflist = 'My diary' ORDER BY pageno").ToArray())
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AfterSwitchUserIndexAndTheContentDialogOpenOnTheNewMainWindow()
+        OnDiary("fay", Sub(Main)
+                           Dim Listed As New List(Of String)
+                           Dim Owners As New List(Of Form)
+                           Dim OpenFirstPage As Action(Of Form) = Sub(F)
+                                                                      Dim W As Index = DirectCast(F, Index)
+                                                                      Owners.Add(W.Owner)
+                                                                      Listed = W.List1.Items.Cast(Of String).ToList()
+                                                                      W.List1.SelectedItem = "My diary"
+                                                                      W.List2.SelectedIndex = 0
+                                                                      Ui.Invoke(W, "Button1_Click")
+                                                                  End Sub
+                           Ui.Dialogs("Index") = OpenFirstPage
+                           Ui.Invoke(Main, "Button2_LinkClicked")
+                           Ui.Dialogs("Form7") = Form7Answer(New List(Of String), "Work", "", "")
+                           Ui.Invoke(Main, "Command3_LinkClicked")
+                           Ui.Invoke(Main, "Command5_LinkClicked")
+
+                           Main = AccountTests.LogIn("gus", "pw")
+                           Ui.Dialogs("Form7") = Sub(F)
+                                                     Owners.Add(F.Owner)
+                                                     Form7Answer(New List(Of String), "Home", "", "")(F)
+                                                 End Sub
+                           Ui.Invoke(Main, "Command3_LinkClicked")
+                           Assert.Equal("Home", Main.Label8.Text)
+                           Ui.Dialogs("Index") = OpenFirstPage
+                           Ui.Invoke(Main, "Button2_LinkClicked")
+                           Assert.Equal("My diary", Main.Label8.Text)
+                           Assert.Equal(New String() {"Home", "My diary"}, Listed.ToArray())
+                           Assert.Equal(New Form() {Main, Main}, Owners.Skip(1).ToArray())
                        End Sub)
     End Sub
 

@@ -23,6 +23,7 @@ Public Class PaperRTF
         End Get
         Set(ByVal value As String)
             MyBase.Rtf = System.Text.RegularExpressions.Regex.Replace(value, "\\par\s*}\s*$", "}")
+            If Not Quiet Then Forget()
         End Set
     End Property
 
@@ -38,15 +39,138 @@ Public Class PaperRTF
     Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
         Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         If Field IsNot Nothing Then Field.SetValue(Me, If(SelectionLength > 0, SelectionLength, -1))
-        MyBase.OnSelectionChanged(e)
+        If Not Quiet Then MyBase.OnSelectionChanged(e)
     End Sub
 
-    ''' <summary>Redoes the last undone change and lays the text out again, which Mono's Redo leaves undone.</summary>
-    Public Shadows Sub Redo()
-        MyBase.Redo()
-        WordWrap = False
-        WordWrap = True
+    ''' <summary>The page at one time: its RTF, its text and the selection to show with it.</summary>
+    Private Structure PageState
+        Dim Rtf, Text As String
+        Dim Start, Length As Integer
+    End Structure
+
+    ''' <summary>
+    ''' The page's history (Mono's RichTextBox keeps none that works): the page before each edit the user
+    ''' can take back, the pages taken back, the page now, the caret after the last character typed, and
+    ''' whether the editor is changing itself (no edit, no selection to tell).
+    ''' </summary>
+    Private Undos, Redos As New Stack(Of PageState)
+    Private Shown As PageState
+    Private Typed As Integer
+    Private Quiet As Boolean
+
+    ''' <summary>
+    ''' The page now. Its Rtf is read selecting each paragraph: the toolbar is not told, and Mono's selection
+    ''' length (see OnSelectionChanged) is left as it was.
+    ''' </summary>
+    Private Function Page() As PageState
+        Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim Kept As Object = If(Field Is Nothing, Nothing, Field.GetValue(Me))
+        Quiet = True
+        Page = New PageState With {.Rtf = Rtf, .Text = Text, .Start = SelectionStart, .Length = SelectionLength}
+        Quiet = False
+        If Field IsNot Nothing Then Field.SetValue(Me, Kept)
+    End Function
+
+    ''' <summary>A page opened: its history starts empty, as on Windows.</summary>
+    Private Sub Forget()
+        Undos.Clear()
+        Redos.Clear()
+        Shown = Page()
+        Typed = 0
     End Sub
+
+    ''' <summary>Empties the page and starts its history again.</summary>
+    Public Shadows Sub Clear()
+        MyBase.Clear()
+        Forget()
+    End Sub
+
+    ''' <summary>
+    ''' Each edit keeps the page as it was before it, except that characters typed one after another
+    ''' make one edit, up to the start of the next word. The page taken back shows the formatted text
+    ''' selected, or the caret where the text changed.
+    ''' </summary>
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        If Not Quiet Then
+            Dim Before As PageState = Shown
+            Dim Written As String = Text
+            Dim Added As Integer = Written.Length - Len(Before.Text)
+            If Not (Added = 1 AndAlso Typed > 0 AndAlso SelectionStart = Typed + 1 AndAlso (Char.IsWhiteSpace(Written(Typed)) OrElse Not Char.IsWhiteSpace(Written(Typed - 1)))) Then
+                Dim Same As Integer = 0
+                While Same < Math.Min(Written.Length, Len(Before.Text)) AndAlso Written(Same) = Before.Text(Same)
+                    Same += 1
+                End While
+                If Written = Before.Text Then Before.Start = SelectionStart : Before.Length = SelectionLength Else Before.Start = Same : Before.Length = 0
+                Undos.Push(Before)
+                Redos.Clear()
+            End If
+            Typed = If(Added = 1, SelectionStart, 0)
+            Shown = Page()
+        End If
+        MyBase.OnTextChanged(e)
+    End Sub
+
+    ''' <summary>Shows a page of the history.</summary>
+    Private Sub Show(ByVal Page As PageState)
+        Quiet = True
+        Rtf = Page.Rtf
+        Quiet = False
+        [Select](Page.Start, Page.Length)
+        Shown = Page
+        Typed = 0
+    End Sub
+
+    ''' <summary>Whether there is an edit to take back; the toolbar's Undo follows it.</summary>
+    Public Shadows ReadOnly Property CanUndo() As Boolean
+        Get
+            Return Undos.Count > 0
+        End Get
+    End Property
+
+    ''' <summary>Whether there is an edit taken back to put back.</summary>
+    Public Shadows ReadOnly Property CanRedo() As Boolean
+        Get
+            Return Redos.Count > 0
+        End Get
+    End Property
+
+    ''' <summary>Takes back the last edit.</summary>
+    Public Shadows Sub Undo()
+        If CanUndo Then Redos.Push(Shown) : Show(Undos.Pop())
+    End Sub
+
+    ''' <summary>Puts back the last edit taken back.</summary>
+    Public Shadows Sub Redo()
+        If CanRedo Then Undos.Push(Shown) : Show(Redos.Pop())
+    End Sub
+
+    ''' <summary>Ctrl+Z and Ctrl+Y that the menu does not take (nothing to undo or redo) are not left to Mono's own undo.</summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        Return MyBase.ProcessCmdKey(msg, keyData) OrElse keyData = (Keys.Control Or Keys.Z) OrElse keyData = (Keys.Control Or Keys.Y)
+    End Function
+
+    ''' <summary>The selection's text colour; a change of it is an edit of the page.</summary>
+    Public Shadows Property SelectionColor() As Color
+        Get
+            Return MyBase.SelectionColor
+        End Get
+        Set(ByVal value As Color)
+            Dim Was As Color = MyBase.SelectionColor
+            MyBase.SelectionColor = value
+            If value.ToArgb() <> Was.ToArgb() Then OnTextChanged(EventArgs.Empty)
+        End Set
+    End Property
+
+    ''' <summary>The alignment of the selection's paragraphs; a change of it is an edit of the page.</summary>
+    Public Shadows Property SelectionAlignment() As HorizontalAlignment
+        Get
+            Return MyBase.SelectionAlignment
+        End Get
+        Set(ByVal value As HorizontalAlignment)
+            MyBase.SelectionAlignment = value
+            OnTextChanged(EventArgs.Empty)
+        End Set
+    End Property
 
     ''' <summary>
     ''' Changes the font of each run of one font in the selection, so what is not changed stays as it was
@@ -97,16 +221,19 @@ Public Class PaperRTF
                        If Not SwitchOn.HasValue Then SwitchOn = (F.Style And Style) = 0
                        Return New Font(F, If(SwitchOn.Value, F.Style Or Style, F.Style And Not Style))
                    End Function)
+        OnTextChanged(EventArgs.Empty)
     End Sub
 
     ''' <summary>Sets the size of the selection's font.</summary>
     Public Sub FontSelectionTools(ByVal FontSize As Integer)
         ChangeFont(Function(F As Font) New Font(F.FontFamily, FontSize, F.Style))
+        OnTextChanged(EventArgs.Empty)
     End Sub
 
     ''' <summary>Sets the selection's font by name, keeping its size and style.</summary>
     Public Sub FontSelectionName(ByVal FontName As String)
         ChangeFont(Function(F As Font) New Font(FontName, F.Size, F.Style))
+        OnTextChanged(EventArgs.Empty)
     End Sub
 
     ''' <summary>
@@ -139,6 +266,7 @@ Public Class PaperRTF
             [Select](Start, Length)
             WordWrap = False
             WordWrap = True
+            Shown.Rtf = Page().Rtf
         End Set
     End Property
 

@@ -75,6 +75,32 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub UndoAndRedoTakeBackAndPutBackThisPagesEditsAndAnOpenedPageHasNone()
+        ContentsTests.OnDiary("kim", Sub(Main)
+                                         For Each C As Char In "one two"
+                                             Main.Text1.SelectedText = C
+                                         Next
+                                         Main.Text1.Select(4, 3)
+                                         Ui.Invoke(Main, "BoldButt_LinkClicked")
+                                         Ui.Invoke(Main, "UndoButt_LinkClicked")
+                                         Assert.Equal(FontStyle.Regular, Main.Text1.SelectionFont.Style)
+                                         Ui.Invoke(Main, "UndoButt_LinkClicked")
+                                         Assert.Equal("one ", Main.Text1.Text)
+                                         Ui.Invoke(Main, "RedoButt_LinkClicked")
+                                         Ui.Invoke(Main, "RedoButt_LinkClicked")
+                                         Assert.Equal("one two", Main.Text1.Text)
+                                         Assert.Equal(FontStyle.Bold, Main.Text1.SelectionFont.Style)
+                                         Assert.False(Main.RedoButt.Enabled)
+                                         Ui.Invoke(Main, "Command12_Click")
+                                         Ui.Invoke(Main, "Command7_LinkClicked")
+                                         Assert.False(Main.UndoButt.Enabled)
+                                         Main.Text1.SelectedText = "x"
+                                         Ui.Invoke(Main, "Command4_Click")
+                                         Assert.False(Main.UndoButt.Enabled)
+                                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveAsWritesRichTextOrPlainText()
         ContentsTests.OnDiary("hal", Sub(Main)
                                          Format(Main)

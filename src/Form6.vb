@@ -567,6 +567,7 @@ Friend Class Form6
         AddComm.ExecuteNonQuery()
         AddComm.Connection.Close()
         RSSLst.Items.Item(RSSLst.SelectedIndex) = RSSTitTxt.Text
+        RSSLst.SelectedItem = RSSTitTxt.Text ' Mono re-sorts the list when an item is set: the saved feed stays selected.
         HlpLblTxt(Color.Red, "RSS record saved.")
     End Sub
 

@@ -163,6 +163,11 @@ Public Class RSS
 
     Private Sub GetRSSLink()
         Try
+            ' The thread hands its work to the window's thread: Mono's X11 driver hangs on controls changed from another.
+            If InvokeRequired Then
+                BeginInvoke(New MethodInvoker(AddressOf GetRSSLink))
+                Exit Sub
+            End If
             ProConn.Open()
             ProComm.CommandText = "SELECT * FROM DDRSS WHERE RSSTitle=?"
             ProComm.Parameters.Clear()

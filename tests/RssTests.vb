@@ -1,7 +1,6 @@
 Imports System.IO
-Imports System.Reflection
 
-''' <summary>The RSS window: a feed's items, an item's page, its link and the history.</summary>
+''' <summary>The RSS window: a feed's items, an item's page, its link and the history; Options' RSS tab.</summary>
 Public Class RssTests
     Private Shared Function Item(ByVal Title As String, ByVal Rest As String) As String
         Return "<item><title>" & Title & "</title>" & Rest & "</item>"
@@ -35,8 +34,15 @@ Public Class RssTests
 
                    Ui.Invoke(Main, "Button17_LinkClicked")
                    Dim Window As RSS = DigitalDiary.My.MyProject.Forms.RSS
+                   Dim Setter As Threading.Thread = Nothing
+                   AddHandler Window.Label4.TextChanged, Sub() Setter = Threading.Thread.CurrentThread
+                   ' The fetch runs as the program starts it; meanwhile the window's thread takes its messages.
                    Window.List1.SelectedItem = "News"
-                   CType(GetType(RSS).GetField("RSSThread", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window), Threading.Thread).Join()
+                   Dim Until As Date = Now.AddSeconds(10)
+                   Do Until Window.Label4.Text = "Connected" OrElse Now > Until
+                       Application.DoEvents()
+                   Loop
+                   Assert.Same(Threading.Thread.CurrentThread, Setter)
                    Assert.Equal({"First", "Second", "Third"}, Window.List2.Items.Cast(Of String).ToArray())
 
                    Window.List2.SelectedItem = "Second"
@@ -74,6 +80,31 @@ Public Class RssTests
                    Ui.Invoke(Window, "Button2_Click")
                    Assert.Equal("", Window.RSSPage.LocationURL)
                    Window.Close()
+                   UiSteps.Fresh()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFeedRenamedInOptionsIsSavedTwiceOverItselfAndTheOtherFeedsStay()
+        Ui.Reset()
+        Ui.Run(Sub()
+                   UiSteps.Fresh()
+                   Diary.NewFolder()
+                   AccountTests.LogIn("alice", "pw")
+                   Dim O As Form6 = DigitalDiary.My.MyProject.Forms.Form6
+                   O.Show()
+                   For Each Feed As String In {"Local Test", "Feed Two"}
+                       O.RSSTitTxt.Text = Feed
+                       O.RSSLnkTxt.Text = "http://127.0.0.1/" & Feed
+                       Ui.Invoke(O, "Button1_Click")
+                   Next
+                   O.RSSLst.SelectedItem = "Local Test"
+                   O.RSSTitTxt.Text = "A Local Test"
+                   Ui.Invoke(O, "Button3_Click")
+                   Ui.Invoke(O, "Button3_Click")
+                   Assert.Equal({"A Local Test http://127.0.0.1/Local Test", "Feed Two http://127.0.0.1/Feed Two"},
+                                UiSteps.Query("ALICE.DAT", "SELECT RSSTitle || ' ' || RSSLink FROM DDRSS ORDER BY RSSTitle").ToArray())
+                   O.Hide()
                    UiSteps.Fresh()
                End Sub)
     End Sub

@@ -37,7 +37,7 @@ Module DDGlobals
     Public SfileDia As New SaveFileDialog
     Public OfileDia As New OpenFileDialog
     Public PrintDia As New PrintDialog
-    Public PrintRTFText As New RichTextBox
+    Public PrintRTFText As New PaperRTF
     Public CommaTXT As New TextBox With {.MaxLength = Integer.MaxValue}
 
     Public AllowSender As Boolean = True

@@ -42,6 +42,21 @@ Public Class PaperRTF
         If Not Quiet Then MyBase.OnSelectionChanged(e)
     End Sub
 
+    ''' <summary>
+    ''' The selection's font. Select past the end of the text leaves Mono's selection length (see
+    ''' OnSelectionChanged) longer than the empty selection, and its SelectionFont throws: it is set first.
+    ''' </summary>
+    Public Shadows Property SelectionFont() As Font
+        Get
+            Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If Field IsNot Nothing AndAlso SelectionLength = 0 Then Field.SetValue(Me, -1)
+            Return MyBase.SelectionFont
+        End Get
+        Set(ByVal value As Font)
+            MyBase.SelectionFont = value
+        End Set
+    End Property
+
     ''' <summary>The page at one time: its RTF, its text and the selection to show with it.</summary>
     Private Structure PageState
         Dim Rtf, Text As String

@@ -322,6 +322,8 @@ Partial Friend Class Form1
             PrintPre.ShowIcon = False
             PrintPre.UseAntiAlias = False
             PrintPre.ShowDialog()
+            ' Mono's preview leaves its own controller on the document: printing goes to the printer again.
+            PrintDoc.PrintController = New StandardPrintController
         Catch Exp As Exception
             MsgBox(Exp.Message)
         End Try

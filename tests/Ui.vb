@@ -48,7 +48,8 @@ Public Module Ui
                 Answered.Add(F)
                 Messages.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)))
                 F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
-            ElseIf F.Modal AndAlso Dialogs.ContainsKey(F.GetType().Name) Then
+                ' A dialog is acted on once shown: one whose Load takes messages (AddContact's) is not closed in it.
+            ElseIf F.Modal AndAlso Dialogs.ContainsKey(F.GetType().Name) AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)) Then
                 Dim Act As Action(Of Form) = Dialogs(F.GetType().Name)
                 Dialogs.Remove(F.GetType().Name)
                 Act(F)

@@ -323,7 +323,7 @@ Partial Friend Class Form1
             PrintPre.UseAntiAlias = False
             PrintPre.ShowDialog()
             ' Mono's preview leaves its own controller on the document: printing goes to the printer again.
-            PrintDoc.PrintController = New StandardPrintController
+            PrintDoc.PrintController = New PrinterController
         Catch Exp As Exception
             MsgBox(Exp.Message)
         End Try

@@ -18,8 +18,21 @@ Partial Friend Class Form1
         MyBase.New()
         InitializeComponent()
         Timer1 = New System.Windows.Forms.Timer(Me.components)
-        PrintDoc = New System.Drawing.Printing.PrintDocument
+        PrintDoc = New System.Drawing.Printing.PrintDocument With {.PrintController = New PrinterController}
     End Sub
+
+    ''' <summary>
+    ''' Prints to the printer. Mono's PostScript pages (libgdiplus) take a unit of 1/100 inch for a point,
+    ''' so that a page overflows its paper: they are scaled to 72/100.
+    ''' </summary>
+    Private Class PrinterController
+        Inherits System.Drawing.Printing.StandardPrintController
+
+        Public Overrides Function OnStartPage(ByVal Document As System.Drawing.Printing.PrintDocument, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Graphics
+            OnStartPage = MyBase.OnStartPage(Document, e)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then OnStartPage.ScaleTransform(0.72F, 0.72F)
+        End Function
+    End Class
 
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then components.Dispose()

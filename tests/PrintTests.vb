@@ -37,6 +37,7 @@ Public Class PrintTests
                                          Dim Text As String = System.Text.RegularExpressions.Regex.Replace(Reader.StandardOutput.ReadToEnd(), " +", " ")
                                          Assert.Contains("My diary", Text)
                                          Assert.Contains("Line 1" & vbLf, Text)
+                                         Assert.Contains("Line 60" & vbLf, Text)
                                          Assert.Contains("Line 80 end", Text)
                                      End Sub)
     End Sub

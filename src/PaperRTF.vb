@@ -32,13 +32,15 @@ Public Class PaperRTF
         If FileType = RichTextBoxStreamType.RichText Then IO.File.WriteAllText(Path, Rtf) Else MyBase.SaveFile(Path, FileType)
     End Sub
 
+    ' Mono's own selection length (see OnSelectionChanged); Nothing where there is none.
+    Private Shared ReadOnly SelectionLengthField As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
     ''' <summary>
     ''' Mono's SelectionFont and SelectionColor read a selection length that Select sets but the mouse and
     ''' the keys do not; it is set here for every selection, so they read the selected text.
     ''' </summary>
     Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
-        Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If Field IsNot Nothing Then Field.SetValue(Me, If(SelectionLength > 0, SelectionLength, -1))
+        If SelectionLengthField IsNot Nothing Then SelectionLengthField.SetValue(Me, If(SelectionLength > 0, SelectionLength, -1))
         If Not Quiet Then MyBase.OnSelectionChanged(e)
     End Sub
 
@@ -48,8 +50,7 @@ Public Class PaperRTF
     ''' </summary>
     Public Shadows Property SelectionFont() As Font
         Get
-            Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If Field IsNot Nothing AndAlso SelectionLength = 0 Then Field.SetValue(Me, -1)
+            If SelectionLengthField IsNot Nothing AndAlso SelectionLength = 0 Then SelectionLengthField.SetValue(Me, -1)
             Return MyBase.SelectionFont
         End Get
         Set(ByVal value As Font)
@@ -78,12 +79,11 @@ Public Class PaperRTF
     ''' length (see OnSelectionChanged) is left as it was.
     ''' </summary>
     Private Function Page() As PageState
-        Dim Field As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim Kept As Object = If(Field Is Nothing, Nothing, Field.GetValue(Me))
+        Dim Kept As Object = If(SelectionLengthField Is Nothing, Nothing, SelectionLengthField.GetValue(Me))
         Quiet = True
         Page = New PageState With {.Rtf = Rtf, .Text = Text, .Start = SelectionStart, .Length = SelectionLength}
         Quiet = False
-        If Field IsNot Nothing Then Field.SetValue(Me, Kept)
+        If SelectionLengthField IsNot Nothing Then SelectionLengthField.SetValue(Me, Kept)
     End Function
 
     ''' <summary>A page opened: its history starts empty, as on Windows.</summary>

@@ -236,6 +236,8 @@ Partial Friend Class Form1
             PrintDia.Document = PrintDoc
             If PrintDia.ShowDialog() = DialogResult.OK Then
                 PrintDoc.Print()
+                ' Mono's Print dialog wraps the document's controller in its own, which the preview would keep.
+                PrintDoc.PrintController = New PrinterController
             End If
         Catch Exp As Exception
             MsgBox(Exp.Message)
@@ -278,7 +280,7 @@ Partial Friend Class Form1
                 ' Each pass moves the selection one character on, so only the style (bold, italic,
                 ' underline, strikeout) is taken from the text. Every character prints in 9-point
                 ' Courier New, whatever its font and size on screen.
-                PrintRTFText.Select(PageCharCount, 1)
+                PrintRTFText.Select(PageCharCount - 1, 1)
                 PrintText = New Font("Courier New", 9, PrintRTFText.SelectionFont.Style)
                 If PageChar = vbLf Then
                     ' A line feed moves down before it is drawn: 9 + 5 = 14 units per line with

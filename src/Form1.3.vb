@@ -22,15 +22,16 @@ Partial Friend Class Form1
     End Sub
 
     ''' <summary>
-    ''' Prints to the printer. Mono's PostScript pages (libgdiplus) take a unit of 1/100 inch for a point,
-    ''' so that a page overflows its paper: they are scaled to 72/100.
+    ''' Prints to the printer. Mono's PostScript pages (libgdiplus) draw text taking a unit of 1/100 inch
+    ''' for a point, so that a page overflows its paper, but lines in the page's unit: the page is drawn in
+    ''' points, scaled to 72/100.
     ''' </summary>
     Private Class PrinterController
         Inherits System.Drawing.Printing.StandardPrintController
 
         Public Overrides Function OnStartPage(ByVal Document As System.Drawing.Printing.PrintDocument, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Graphics
             OnStartPage = MyBase.OnStartPage(Document, e)
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then OnStartPage.ScaleTransform(0.72F, 0.72F)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then OnStartPage.PageUnit = GraphicsUnit.Point : OnStartPage.ScaleTransform(0.72F, 0.72F)
         End Function
     End Class
 

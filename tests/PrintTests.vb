@@ -6,17 +6,20 @@ Public Class PrintTests
     Public Sub PreviewDrawsEveryPageAndPrintWritesThePageToThePrinter()
         ContentsTests.OnDiary("pam", Sub(Main)
                                          Main.Text1.Text = String.Join(vbLf, Enumerable.Range(1, 80).Select(Function(i) "Line " & i)) & " end"
+                                         Main.Text1.Select(Main.Text1.TextLength - 3, 3)
+                                         Ui.Invoke(Main, "BoldButt_LinkClicked")
                                          Dim Drawn As New List(Of Boolean)
                                          AddHandler Main.PrintDoc.PrintPage, Sub(S, E) Drawn.Add(E.HasMorePages)
-                                         Ui.Dialogs("PrintPreviewDialog") = Sub(F)
-                                                                               Dim Waited As Integer = 0
-                                                                               While Not Drawn.Contains(False) AndAlso Waited < 100
-                                                                                   Application.DoEvents()
-                                                                                   Threading.Thread.Sleep(50)
-                                                                                   Waited += 1
-                                                                               End While
-                                                                               F.Close()
-                                                                           End Sub
+                                         Dim Preview As Action(Of Form) = Sub(F)
+                                                                         Dim Waited As Integer = 0
+                                                                         While Not Drawn.Contains(False) AndAlso Waited < 100
+                                                                             Application.DoEvents()
+                                                                             Threading.Thread.Sleep(50)
+                                                                             Waited += 1
+                                                                         End While
+                                                                         F.Close()
+                                                                     End Sub
+                                         Ui.Dialogs("PrintPreviewDialog") = Preview
                                          Ui.Invoke(Main, "PrintPreviewMenuItem_Click")
                                          Assert.Empty(Ui.Messages)
                                          Assert.Equal(New Boolean() {True, False}, Drawn.ToArray())
@@ -33,12 +36,43 @@ Public Class PrintTests
                                          End While
                                          Threading.Thread.Sleep(500)
                                          Dim Pdf As String = Directory.GetFiles(Printed).Except(Before).Single()
-                                         Dim Reader As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & Pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                                         Dim Text As String = System.Text.RegularExpressions.Regex.Replace(Reader.StandardOutput.ReadToEnd(), " +", " ")
+
+                                         ' A preview after the print draws its pages again and prints nothing.
+                                         Drawn.Clear()
+                                         Ui.Dialogs("PrintPreviewDialog") = Preview
+                                         Ui.Invoke(Main, "PrintPreviewMenuItem_Click")
+                                         Assert.Equal(New Boolean() {True, False}, Drawn.ToArray())
+                                         Threading.Thread.Sleep(3000)
+                                         Assert.Equal(Before.Length + 1, Directory.GetFiles(Printed).Length)
+
+                                         Dim Text As String = System.Text.RegularExpressions.Regex.Replace(Output("pdftotext", "-layout """ & Pdf & """ -"), " +", " ")
                                          Assert.Contains("My diary", Text)
                                          Assert.Contains("Line 1" & vbLf, Text)
                                          Assert.Contains("Line 60" & vbLf, Text)
                                          Assert.Contains("Line 80 end", Text)
+                                         ' The bold word prints bold, in a font of its own, and nothing around it does.
+                                         Assert.Matches(">e ?n ?d</text>", Output("pdftohtml", "-xml -i -stdout """ & Pdf & """"))
+
+                                         ' The rule under the header, at 72 dots an inch: the longest dark row of page 1.
+                                         Output("pdftoppm", "-r 72 -gray -singlefile -f 1 -l 1 """ & Pdf & """ """ & Pdf & """")
+                                         Dim Image As Byte() = File.ReadAllBytes(Pdf & ".pgm")
+                                         Dim Header As String() = System.Text.Encoding.ASCII.GetString(Image, 0, 20).Split(New Char() {CChar(vbLf), " "c})
+                                         Dim Width As Integer = CInt(Header(1)), Height As Integer = CInt(Header(2))
+                                         Dim Offset As Integer = Image.Length - Width * Height
+                                         Dim RuleRow As Integer = -1, RuleLength As Integer = 0
+                                         For Row As Integer = 0 To Height - 1
+                                             Dim Dark As Integer = Enumerable.Range(0, Width).Count(Function(X) Image(Offset + Row * Width + X) < 128)
+                                             If Dark > RuleLength Then RuleRow = Row : RuleLength = Dark
+                                         Next
+                                         Dim HeaderBottom As Double = Double.Parse(System.Text.RegularExpressions.Regex.Match(Output("pdftotext", "-bbox """ & Pdf & """ -"), "yMax=""([0-9.]+)"">My<").Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+                                         Assert.InRange(RuleRow, HeaderBottom, HeaderBottom + 14)
+                                         Assert.InRange(RuleLength, Width * 0.7, Width)
                                      End Sub)
     End Sub
+
+    Private Shared Function Output(ByVal Program As String, ByVal Arguments As String) As String
+        Dim Reader As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(Program, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Output = Reader.StandardOutput.ReadToEnd()
+        Reader.WaitForExit()
+    End Function
 End Class

@@ -23,7 +23,8 @@ Public Class PaperRTF
         End Get
         Set(ByVal value As String)
             MyBase.Rtf = System.Text.RegularExpressions.Regex.Replace(value, "\\par\s*}\s*$", "}")
-            If Not Quiet Then Forget()
+            ' A page opened starts its history empty, and the toolbar is told, as by Windows' TextChanged.
+            If Not Quiet Then Forget() : MyBase.OnTextChanged(EventArgs.Empty)
         End Set
     End Property
 

@@ -143,6 +143,7 @@ Public Class EditorTests
                                          Assert.Equal("My diary", Main.Label8.Text)
                                          Assert.Equal("Page: 1 of 2", Main.Label2.Text)
                                          Assert.True(Main.NextPageMenuItem.Enabled And Not Main.PreviousPageMenuItem.Enabled)
+                                         Assert.False(Main.UndoButt.Enabled Or Main.UndoMenuItem.Enabled)
                                          Assert.True(Yellow(Main) > 0)
                                          Ui.Invoke(S, "Button1_Click")
                                          Assert.Equal("A big job", Main.Text1.Text)

@@ -549,8 +549,7 @@ Friend Class Form6
         AddComm.Connection.Open()
         AddComm.ExecuteNonQuery()
         AddComm.Connection.Close()
-        RSSLst.Items.Add(RSSTitTxt.Text)
-        RSSLst.SelectedItem = RSSTitTxt.Text
+        RSSLst.SelectedIndex = RSSLst.Items.Add(RSSTitTxt.Text) ' Mono's sorted Add selects the former feed again and shows its fields: the added feed is selected by its index.
         HlpLblTxt(Color.Red, "RSS record added.")
         Button2.Enabled = True
         Button3.Enabled = True

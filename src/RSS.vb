@@ -163,11 +163,6 @@ Public Class RSS
 
     Private Sub GetRSSLink()
         Try
-            ' The thread hands its work to the window's thread: Mono's X11 driver hangs on controls changed from another.
-            If InvokeRequired Then
-                BeginInvoke(New MethodInvoker(AddressOf GetRSSLink))
-                Exit Sub
-            End If
             ProConn.Open()
             ProComm.CommandText = "SELECT * FROM DDRSS WHERE RSSTitle=?"
             ProComm.Parameters.Clear()
@@ -176,23 +171,31 @@ Public Class RSS
             Dim ProReader As OleDbDataReader = ProComm.ExecuteReader
             ProComm.Parameters.Clear()
             While ProReader.Read()
+                Dim Link As String = ProReader.Item("RSSLink")
+                ProConn.Close() ' The diary is closed during the download: the window's thread opens it meanwhile (Save).
                 Try
-                    s = wc.OpenRead(ProReader.Item("RSSLink"))
+                    s = wc.OpenRead(Link)
                     sr = New IO.StreamReader(s, System.Text.Encoding.Default, False)
-
-                    RSSTxt.Text = sr.ReadToEnd
-                    RSSTxt.Text = Replace(RSSTxt.Text, "&lt;", "<")
-                    RSSTxt.Text = Replace(RSSTxt.Text, "&gt;", ">")
-                    RSSTxt.Text = Replace(RSSTxt.Text, "&amp;", "&")
-                    RSSTxt.Text = Replace(RSSTxt.Text, "&quot;", """")
-                    RSSGetItems()
-                    Group2.Text = CStr(List1.SelectedItem)
-                    Label4.ForeColor = System.Drawing.Color.Blue
-                    Label4.Text = "Connected"
+                    Dim Feed As String = sr.ReadToEnd
+                    sr.Close() ' Mono keeps an open response on one of a server's two connections: the third fetch would wait forever.
+                    ' The feed is read on this thread, the controls change on the window's: Mono's X11 driver hangs on controls changed from another thread.
+                    BeginInvoke(New MethodInvoker(Sub()
+                                                      RSSTxt.Text = Feed
+                                                      RSSTxt.Text = Replace(RSSTxt.Text, "&lt;", "<")
+                                                      RSSTxt.Text = Replace(RSSTxt.Text, "&gt;", ">")
+                                                      RSSTxt.Text = Replace(RSSTxt.Text, "&amp;", "&")
+                                                      RSSTxt.Text = Replace(RSSTxt.Text, "&quot;", """")
+                                                      RSSGetItems()
+                                                      Group2.Text = CStr(List1.SelectedItem)
+                                                      Label4.ForeColor = System.Drawing.Color.Blue
+                                                      Label4.Text = "Connected"
+                                                  End Sub))
 
                 Catch
-                    Label4.ForeColor = System.Drawing.Color.Red
-                    Label4.Text = "Unable to connect, Please check your internet connection."
+                    BeginInvoke(New MethodInvoker(Sub()
+                                                      Label4.ForeColor = System.Drawing.Color.Red
+                                                      Label4.Text = "Unable to connect, Please check your internet connection."
+                                                  End Sub))
                 End Try
                 Exit While
             End While

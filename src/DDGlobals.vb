@@ -49,6 +49,21 @@ Module DDGlobals
     Public WithEvents RecoContext As SpeechLib.SpSharedRecoContext
     Public Grammar As SpeechLib.ISpeechRecoGrammar
 
+    ''' <summary>
+    ''' The program's message boxes: the VB runtime's MsgBox, but owned by the window kept on top
+    ''' (HyperClipboard) while one is shown. Mono's MsgBox makes a box transient for the
+    ''' application's main form (the login window, hidden) and on top only when the active window
+    ''' is, so one raised from the main window opened beneath HyperClipboard.
+    ''' </summary>
+    Public Function MsgBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = Nothing) As MsgBoxResult
+        Dim OnTop As Form = Nothing
+        For Each Shown As Form In Application.OpenForms
+            If Shown.Visible AndAlso Shown.TopMost Then OnTop = Shown
+        Next
+        If CStr(Title) = "" Then Title = Reflection.Assembly.GetExecutingAssembly().GetName().Name
+        Return MessageBox.Show(OnTop, CStr(Prompt), CStr(Title), Buttons And 15, Buttons And 240, Buttons And 3840)
+    End Function
+
     ' Runs a statement on the given database with its values bound in order.
     Public Sub Execute(ByVal Conn As OleDbConnection, ByVal SQL As String, ByVal ParamArray Values() As Object)
         Dim Cmd As New OleDbCommand(SQL, Conn)

@@ -7,6 +7,7 @@ Public Class ClipboardTests
                    Diary.NewFolder()
                    Dim Main As Form1 = AccountTests.LogIn("erin", "pw")
                    Ui.Messages.Clear()
+                   Ui.Owners.Clear()
                    Ui.Invoke(Main, "Button13_LinkClicked")
                    Dim Keeper As Form5 = DigitalDiary.My.MyProject.Forms.Form5
                    Clipboard.SetText("note one")
@@ -31,6 +32,8 @@ Public Class ClipboardTests
                    Clipboard.SetText("note three")
                    Ui.Invoke(Main, "AutoInsert_Tick")
                    Assert.Equal(New Object() {"note two", "note three"}, Keeper.List1.Items.Cast(Of Object).ToArray())
+                   ' Every box opens owned by HyperClipboard, kept on top with it.
+                   Assert.Equal(New Form() {Keeper, Keeper, Keeper, Keeper}, Ui.Owners.ToArray())
                    Keeper.Check1.Checked = False
                    Keeper.Close()
                    HCBList.Items.Clear()

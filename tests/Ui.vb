@@ -14,6 +14,8 @@ Public Module Ui
     Public Answers As New Queue(Of DialogResult)
     ' The text of each message box seen.
     Public Messages As New List(Of String)
+    ' The owner of each message box seen.
+    Public Owners As New List(Of Form)
     ' What to do with a modal form, by its type name, once it is shown.
     Public Dialogs As New Dictionary(Of String, Action(Of Form))
 
@@ -37,6 +39,7 @@ Public Module Ui
         Next
         Answers.Clear()
         Messages.Clear()
+        Owners.Clear()
         Dialogs.Clear()
     End Sub
 
@@ -47,6 +50,7 @@ Public Module Ui
             If F.GetType().Name = "MessageBoxForm" Then
                 Answered.Add(F)
                 Messages.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)))
+                Owners.Add(F.Owner)
                 F.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
                 ' A dialog is acted on once shown: one whose Load takes messages (AddContact's) is not closed in it.
             ElseIf F.Modal AndAlso Dialogs.ContainsKey(F.GetType().Name) AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)) Then

@@ -358,9 +358,13 @@ Partial Friend Class Form1
         Command5_LinkClicked(sender, e)
     End Sub
 
-    ' Exit.
+    ' Exit. Under Mono a message box is left an owned form of the window whose loop showed it (the login
+    ' window, the main form once the trial window has closed, or Options); left to the finalizer at the end,
+    ' such a window lays itself out after its fonts are gone. So these windows are disposed first.
     Private Sub Command11_Click(ByVal sender As System.Object, ByVal A As System.EventArgs) Handles Command11.Click
         Tray1.Visible = False
+        Form2.Dispose()
+        Form6.Dispose()
         End
     End Sub
 

@@ -332,6 +332,9 @@ Friend Class Form6
                 ComDel.ExecuteNonQuery()
                 ComDel.Connection.Close()
                 MsgBox("Your account deleted, you have to exit now.", MsgBoxStyle.Information, "Program need to restart")
+                ' The windows owning message boxes are disposed before the end, as at Exit.
+                Form2.Dispose()
+                Me.Dispose()
                 End
             End If
             'Get last record count info

@@ -273,8 +273,10 @@ Public Class PaperRTF
                 Marks(2 * i + 1) = CInt(Mark.GetType().GetField("pos", Flags).GetValue(Mark)) + 1
             Next
             Dim Format As Reflection.MethodInfo = Doc.GetType().GetMethods(Flags).First(Function(M) M.Name = "FormatText" AndAlso M.GetParameters().Length = 8)
-            ' FormatText(start line, start, end line, end, font, colour, background, FormatSpecified.BackColor)
-            Format.Invoke(Doc, New Object() {Marks(0), Marks(1), Marks(2), Marks(3), Nothing, Color.Empty, value, [Enum].ToObject(Format.GetParameters()(7).ParameterType, 2)})
+            ' FormatText(start line, start, end line, end, font, colour, background, FormatSpecified.BackColor).
+            ' The page's own background is given as none: Mono draws a selected run that has a background in
+            ' it with the selection's text colour, and the white page's text selected showed nothing.
+            Format.Invoke(Doc, New Object() {Marks(0), Marks(1), Marks(2), Marks(3), Nothing, Color.Empty, If(value.ToArgb() = BackColor.ToArgb(), Color.Empty, value), [Enum].ToObject(Format.GetParameters()(7).ParameterType, 2)})
             ' The selection is marked again on the split text, and the text laid out again.
             Dim Start As Integer = SelectionStart
             Dim Length As Integer = SelectionLength

@@ -30,11 +30,11 @@ Public Class EditorTests
         Return All
     End Function
 
-    ''' <summary>The pixels of the page drawn in the highlight colour.</summary>
-    Private Shared Function Yellow(ByVal Main As Form1) As Integer
+    ''' <summary>The pixels of the page drawn in the colour.</summary>
+    Private Shared Function Painted(ByVal Main As Form1, ByVal Colour As Color) As Integer
         Using B As New Bitmap(Main.Text1.Width, Main.Text1.Height)
             Main.Text1.DrawToBitmap(B, New Rectangle(Point.Empty, B.Size))
-            Return Enumerable.Range(0, B.Width * B.Height).Count(Function(i) B.GetPixel(i Mod B.Width, i \ B.Width).ToArgb() = Color.Yellow.ToArgb())
+            Return Enumerable.Range(0, B.Width * B.Height).Count(Function(i) B.GetPixel(i Mod B.Width, i \ B.Width).ToArgb() = Colour.ToArgb())
         End Using
     End Function
 
@@ -144,7 +144,7 @@ Public Class EditorTests
                                          Assert.Equal("Page: 1 of 2", Main.Label2.Text)
                                          Assert.True(Main.NextPageMenuItem.Enabled And Not Main.PreviousPageMenuItem.Enabled)
                                          Assert.False(Main.UndoButt.Enabled Or Main.UndoMenuItem.Enabled)
-                                         Assert.True(Yellow(Main) > 0)
+                                         Assert.True(Painted(Main, Color.Yellow) > 0)
                                          Ui.Invoke(S, "Button1_Click")
                                          Assert.Equal("A big job", Main.Text1.Text)
 
@@ -157,6 +157,7 @@ Public Class EditorTests
                                          Ui.Invoke(S, "Button1_Click")
                                          Assert.Equal(New String() {"Couldn't find any more results.", "Couldn't find any more results.", "No result found."}, Ui.Messages.ToArray())
                                          S.Close()
+                                         Assert.True(Painted(Main, SystemColors.Highlight) > 0)
                                      End Sub)
     End Sub
 
@@ -177,7 +178,7 @@ Public Class EditorTests
                                              S.Srch.Text = If(Flags = 3, "Big", "big")
                                              Ui.Invoke(S, "Button1_Click")
                                              Found.Add(S.Rslt.Text & " " & Main.Text1.Text)
-                                             Marked.Add(Yellow(Main))
+                                             Marked.Add(Painted(Main, Color.Yellow))
                                          Next
                                          Assert.Equal(New String() {"Found result 1 of 2 big BIGGER", "Found result 1 of 1 big BIGGER", "Found result 1 of 2 big BIGGER", "Found result 1 of 1 Big"}, Found.ToArray())
                                          Assert.True(Marked(0) > Marked(1))

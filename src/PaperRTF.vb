@@ -11,6 +11,7 @@ Public Class PaperRTF
             Dim Paragraphs() As String = System.Text.RegularExpressions.Regex.Split(MyBase.Rtf, "(?<!\\)\\par\n")
             Dim Start As Integer = SelectionStart
             Dim Length As Integer = SelectionLength
+            Dim Scrolled As Integer = View
             Dim At As Integer = 0
             For i As Integer = 0 To Paragraphs.Length - 2
                 [Select](At, 0)
@@ -19,6 +20,7 @@ Public Class PaperRTF
                 At = Text.IndexOf(vbLf, At) + 1
             Next
             [Select](Start, Length)
+            View = Scrolled
             Return Join(Paragraphs, "\par" & vbLf)
         End Get
         Set(ByVal value As String)
@@ -35,6 +37,22 @@ Public Class PaperRTF
 
     ' Mono's own selection length (see OnSelectionChanged); Nothing where there is none.
     Private Shared ReadOnly SelectionLengthField As Reflection.FieldInfo = GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ' Mono's vertical scroll bar of the page; Nothing where there is none.
+    Private Shared ReadOnly ScrollBarField As Reflection.FieldInfo = GetType(TextBoxBase).GetField("vscroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ''' <summary>
+    ''' How far down the page is shown. Mono shows each selection made, so the editor's own selections,
+    ''' made to read or mark the page, put it back where the user had it.
+    ''' </summary>
+    Private Property View() As Integer
+        Get
+            Return If(ScrollBarField Is Nothing, 0, DirectCast(ScrollBarField.GetValue(Me), ScrollBar).Value)
+        End Get
+        Set(ByVal value As Integer)
+            If ScrollBarField IsNot Nothing Then DirectCast(ScrollBarField.GetValue(Me), ScrollBar).Value = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' Mono's SelectionFont and SelectionColor read a selection length that Select sets but the mouse and
@@ -183,7 +201,10 @@ Public Class PaperRTF
             Return MyBase.SelectionAlignment
         End Get
         Set(ByVal value As HorizontalAlignment)
+            ' Mono shows the page from its top where the caret is on its first screen.
+            Dim Scrolled As Integer = View
             MyBase.SelectionAlignment = value
+            View = Scrolled
             OnTextChanged(EventArgs.Empty)
         End Set
     End Property
@@ -201,6 +222,7 @@ Public Class PaperRTF
         Dim Length As Integer = SelectionLength
         Dim RunStart As Integer = Start
         Dim RunFont As Font = Nothing
+        Dim Scrolled As Integer = View
         For At As Integer = Start To Start + Length
             Dim CharFont As Font = Nothing
             If At < Start + Length Then
@@ -215,6 +237,7 @@ Public Class PaperRTF
             If At = RunStart Then RunFont = CharFont
         Next
         [Select](Start, Length)
+        View = Scrolled
     End Sub
 
     ''' <summary>
@@ -292,9 +315,11 @@ Public Class PaperRTF
     Public Sub BackColorSetWhole(ByVal Colour As Color)
         Dim Start As Integer = SelectionStart
         Dim Length As Integer = SelectionLength
+        Dim Scrolled As Integer = View
         SelectAll()
         SelectionBackColor = Colour
         [Select](Start, Length)
+        View = Scrolled
     End Sub
 
     ''' <summary>Marks every match of the text with the colour.</summary>

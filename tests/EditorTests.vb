@@ -101,6 +101,29 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub TypingFormattingAndSavingMidPageLeaveThePageWhereItWasShown()
+        ContentsTests.OnDiary("lee", Sub(Main)
+                                         Page(Main, "one two X" & vbLf & String.Join(vbLf, Enumerable.Range(1, 70).Select(Function(i) "Line " & i)))
+                                         Dim At As Integer = Main.Text1.Text.IndexOf("Line 25")
+                                         Main.Text1.Select(Main.Text1.TextLength, 0)
+                                         Main.Text1.Select(Main.Text1.Text.IndexOf("Line 20"), 0)
+                                         Main.Text1.Select(At + 7, 0)
+                                         Dim Y As Integer = Main.Text1.GetPositionFromCharIndex(At).Y
+                                         Main.Text1.SelectedText = "F"
+                                         Assert.Equal(Y, Main.Text1.GetPositionFromCharIndex(At).Y)
+                                         Main.Text1.Select(At, 4)
+                                         Ui.Invoke(Main, "BoldButt_LinkClicked")
+                                         Ui.Invoke(Main, "TXTCenterButt_LinkClicked")
+                                         Assert.Equal(Y, Main.Text1.GetPositionFromCharIndex(At).Y)
+                                         Ui.Invoke(Main, "Command12_Click")
+                                         Assert.Equal(Y, Main.Text1.GetPositionFromCharIndex(At).Y)
+                                         Main.Text1.Select(At, 400)
+                                         Ui.Invoke(Main, "BoldButt_LinkClicked")
+                                         Assert.Equal(Y, Main.Text1.GetPositionFromCharIndex(At).Y)
+                                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveAsWritesRichTextOrPlainText()
         ContentsTests.OnDiary("hal", Sub(Main)
                                          Format(Main)

@@ -64,6 +64,16 @@ Public Class PaperRTF
     End Sub
 
     ''' <summary>
+    ''' A click in the page gives it the keys, as on Windows. Mono gives a clicked control the focus only when
+    ''' its window holds it already, and a message box of the Search window, once closed, may leave the main
+    ''' window active with the focus still in Search (and in none once Search closes).
+    ''' </summary>
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If Not Focused Then Focus()
+        MyBase.OnMouseDown(e)
+    End Sub
+
+    ''' <summary>
     ''' The selection's font. Select past the end of the text leaves Mono's selection length (see
     ''' OnSelectionChanged) longer than the empty selection, and its SelectionFont throws: it is set first.
     ''' </summary>

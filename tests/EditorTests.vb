@@ -181,6 +181,12 @@ Public Class EditorTests
                                          Assert.Equal(New String() {"Couldn't find any more results.", "Couldn't find any more results.", "No result found."}, Ui.Messages.ToArray())
                                          S.Close()
                                          Assert.True(Painted(Main, SystemColors.Highlight) > 0)
+                                         ' A click in the page (the button pressed at 16,16 and let go) gives it the keys.
+                                         Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                         For Each Button As Integer In New Integer() {&H201, &H202}
+                                             WndProc.Invoke(Main.Text1, New Object() {Message.Create(Main.Text1.Handle, Button, New IntPtr(If(Button = &H201, 1, 0)), New IntPtr(&H100010))})
+                                         Next
+                                         Assert.True(Main.Text1.Focused)
                                      End Sub)
     End Sub
 

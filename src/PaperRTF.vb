@@ -211,7 +211,7 @@ Public Class PaperRTF
             Return MyBase.SelectionAlignment
         End Get
         Set(ByVal value As HorizontalAlignment)
-            ' Mono shows the page from its top where the caret is on its first screen.
+            ' Mono's change of alignment shows the page from its top when the caret lies on its first screen.
             Dim Scrolled As Integer = View
             MyBase.SelectionAlignment = value
             View = Scrolled

@@ -137,7 +137,7 @@ Public Class AddContact
     ''' is added under Combo3's type, so an edit can move an entry between types.
     ''' </summary>
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        If Trim(MoreConTxt.Text) = "" Or MoreConTxt.Text = FilterConName() Then
+        If Trim(MoreConTxt.Text) = "" Or Combo3.SelectedItem + ": " + MoreConTxt.Text = MoreConLst.SelectedItem Then
             Exit Sub
         ElseIf MoreConLst.FindStringExact(Combo3.SelectedItem + ": " + Trim(MoreConTxt.Text)) <> -1 Then
             MoreConTxt.Text = FilterConName()
@@ -168,10 +168,10 @@ Public Class AddContact
     End Sub
 
     ''' <summary>
-    ''' Combo3 holds the type that MoreConLst_SelectedIndexChanged set from the selected line.
+    ''' The hidden list is the one named by the selected line's type, whatever Combo3 shows now.
     ''' </summary>
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        Select Case Combo3.SelectedItem
+        Select Case Split(MoreConLst.SelectedItem, ": ")(0)
             Case "Telephone"
                 GRPTele.Items.RemoveAt(GRPTele.FindStringExact(FilterConName()))
             Case "Cell phone"

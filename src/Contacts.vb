@@ -53,6 +53,7 @@ Public Class Contacts
             If Trim(RTBEMails.Text) = "" Then RTBEMails.Text = "Not Mentioned" & vbCrLf
             If Trim(RTBOthers.Text) = "" Then RTBOthers.Text = "Not Mentioned" & vbCrLf
             Text1.Rtf = "{\rtf1\fbidis\ansi\ansicpg1256\deff0\deflang3073{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}{\colortbl ;\red255\green0\blue0;}\viewkind4\uc1\pard\ltrpar\cf1\b\f0\fs17 Birth:\cf0\par" & RTBtemp.Rtf & "\par\cf1 Relation:\cf0\par" & RTBData.Rtf & "\par\cf1 Telephone:\cf0\par" & RTBTele.Rtf & "\cf1 Cell phone:\cf0\par" & RTBCell.Rtf & "\cf1 E-Mails:\cf0\par" & RTBEMails.Rtf & "\cf1 Other info:\cf0\par" & "\pard\ltrpar" & RTBOthers.Rtf & "\b0\fs17}"
+            RTBtemp.Dispose() : RTBCell.Dispose() : RTBTele.Dispose() : RTBEMails.Dispose() : RTBOthers.Dispose() : RTBData.Dispose()
 
             If IsDBNull(dr("ConPhoto".ToString)) Then
                 ConPhoto.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
@@ -167,10 +168,14 @@ Public Class Contacts
             ConPhoto.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
             Text1.Text = ""
             Label3.Text = ""
+            Button5.Enabled = False
+            Button8.Enabled = False
             MsgBox("No matches found.", MsgBoxStyle.Information, Nothing)
         Else
 
             List1.SelectedIndex = 0
+            Button5.Enabled = True
+            Button8.Enabled = True
 
 
         End If

@@ -7,6 +7,9 @@ Partial Class DorviZoColorPicker
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            textBrush.Dispose()
+            borderPen.Dispose()
+            fontColorName.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

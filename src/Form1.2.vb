@@ -194,10 +194,17 @@ Partial Friend Class Form1
         Z.Parameters.AddWithValue("@pageno", CurrPage)
         Z.Parameters.AddWithValue("@proflist", Label8.Text)
         Z.Connection = ProConn
-        Z.Connection().Open()
-        Z.ExecuteNonQuery()
-        Z.Connection().Close()
-        Status.Text = "Saved"
+        ' A failed update is told, and leaves the diary closed for the next save.
+        Try
+            Z.Connection().Open()
+            Z.ExecuteNonQuery()
+            Status.Text = "Saved"
+        Catch Exp As Exception
+            Status.Text = "Not saved"
+            MsgBox(Exp.Message, MsgBoxStyle.Critical, "Error")
+        Finally
+            Z.Connection().Close()
+        End Try
         Cursor = Cursors.Arrow
         Text1.Focus()
 
@@ -596,13 +603,12 @@ Partial Friend Class Form1
             ' as a number.
             If Format(Now(), "mm") = NAGR + 5 And NAG = False Then
                 ' The timer is stopped while the prompt is open, so ticks cannot pile up more
-                ' prompts. It restarts only when the user answers No.
+                ' prompts. It restarts once the prompt, and the registration window, are closed.
                 Timer1.Stop()
                 If MsgBox("This program is unregistered." + Chr(13) + "Do you want to register?", MsgBoxStyle.YesNo, "Register Digital Diary") = MsgBoxResult.Yes Then
                     If CheckIn.Visible = False Then CheckIn.ShowDialog()
-                Else
-                    Timer1.Start()
                 End If
+                Timer1.Start()
                 NAG = True
             End If
         End If

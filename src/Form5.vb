@@ -52,6 +52,8 @@ Public Class Form5
             If isPresent.GetDataPresent(DataFormats.Text) Then
                 HCBList.Items.Add(CStr(isPresent.GetData(DataFormats.Text)))
                 Me.List1.Items.Add(CStr(isPresent.GetData(DataFormats.Text)))
+            Else
+                GoTo 1
             End If
             If Me.Visible Then
                 MsgBox("Text inserted." & vbCr & HCBList.Items.Count & " items were copied to HyperClipboard.", MsgBoxStyle.OkOnly, "HyperClipboard")

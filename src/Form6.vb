@@ -544,6 +544,10 @@ Friend Class Form6
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If RSSLst.FindStringExact(RSSTitTxt.Text) <> ListBox.NoMatches Then
+            MsgBox("This title is already taken.", MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
         Dim AddComm As New OleDbCommand
         AddComm.CommandText = "Insert Into DDRSS (RSSTitle,RSSLink) Values (?, ?)"
         AddComm.Parameters.AddWithValue("@RSSTitle", RSSTitTxt.Text)
@@ -632,6 +636,8 @@ Friend Class Form6
         Label35.Text = GalleryLst.Items.Count & " record(s) found in your Gallery Database."
         If GalleryLst.Items.Count = 0 Then
             GalleryPic.BackgroundImage = DDImgLst.LoadImg("DBEmpty.jpg")
+            'No picture is shown, so none is kept for the next record
+            PhotoByte = Nothing
         Else
             GalleryLst.SelectedIndex = 0
             Button6.Enabled = True
@@ -652,6 +658,7 @@ Friend Class Form6
         Label35.Text = GalleryLst.Items.Count & " record(s) found in your Gallery Database."
         If GalleryLst.Items.Count = 0 Then
             GalleryPic.BackgroundImage = DDImgLst.LoadImg("DBEmpty.jpg")
+            PhotoByte = Nothing
             Button6.Enabled = False
             Button24.Enabled = False
         Else
@@ -735,6 +742,10 @@ Friend Class Form6
             If Not IsDBNull(sdsData("GalImg".ToString)) Then
                 PhotoByte = sdsData("GalImg".ToString)
                 GalleryPic.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(PhotoByte))
+            Else
+                'A record without a picture shows and keeps none
+                PhotoByte = Nothing
+                GalleryPic.BackgroundImage = Nothing
             End If
             Application.DoEvents()
             Exit Do
@@ -754,7 +765,8 @@ Friend Class Form6
             FileOpen(1, OfileDia.FileName, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
             ReDim PhotoByte(FileLen(OfileDia.FileName) - 1)
             FileGet(1, PhotoByte)
-            GalleryPic.BackgroundImage = System.Drawing.Image.FromFile(OfileDia.FileName)
+            FileClose(1)
+            GalleryPic.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(PhotoByte))
         End If
     End Sub
 

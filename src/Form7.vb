@@ -54,25 +54,25 @@ Friend Class Form7
         Dim hbmMask As IntPtr
         Dim hbmColor As IntPtr
     End Structure
-    <DllImport("shell32.dll", EntryPoint:="ExtractIconEx", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("shell32.dll", EntryPoint:="ExtractIconEx", CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function ExtractSmallIconEx(ByVal lpszFile As String, ByVal nIconIndex As Integer, ByVal phiconLarge As IntPtr, ByVal phiconSmall() As IntPtr, ByVal nIcons As Integer) As Boolean
     End Function
-    <DllImport("shell32.dll", EntryPoint:="ExtractIconEx", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("shell32.dll", EntryPoint:="ExtractIconEx", CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function ExtractLargeIconEx(ByVal lpszFile As String, ByVal nIconIndex As Integer, ByVal phiconLarge() As IntPtr, ByVal phiconSmall As IntPtr, ByVal nIcons As Integer) As Boolean
     End Function
-    <DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
     End Function
-    <DllImport("user32", EntryPoint:="GetIconInfo", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("user32", EntryPoint:="GetIconInfo", CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function GetIconInfo(ByVal hIcon As IntPtr, ByRef piconinfo As ICONINFO) As Boolean
     End Function
-    <DllImport("Gdi32", EntryPoint:="GetDeviceCaps", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("Gdi32", EntryPoint:="GetDeviceCaps", CallingConvention:=CallingConvention.Winapi)> _
     Public Shared Function GetDeviceCaps(ByVal hDC As IntPtr, ByVal nIndex As Integer) As Integer
     End Function
-    <DllImport("Gdi32", EntryPoint:="CreateDC", CharSet:=CharSet.Auto, CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("Gdi32", EntryPoint:="CreateDC", CharSet:=CharSet.Auto, CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function CreateDC(ByVal lpszDriver As String, ByVal lpszDeviceName As String, ByVal lpszOutput As String, ByVal devMode As IntPtr) As IntPtr
     End Function
-    <DllImport("Gdi32", EntryPoint:="DeleteDC", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("Gdi32", EntryPoint:="DeleteDC", CallingConvention:=CallingConvention.Winapi)> _
     Private Shared Function DeleteDC(ByVal hDC As IntPtr) As Boolean
     End Function
     ''' <summary>
@@ -118,7 +118,7 @@ Friend Class Form7
         End If
         ' 32bit check
         If System.Environment.OSVersion.Version.Major >= 5 Then
-            If System.Environment.OSVersion.Version.Minor >= 1 Then
+            If System.Environment.OSVersion.Version.Major > 5 Or System.Environment.OSVersion.Version.Minor >= 1 Then
                 If ColorDepth = 32 Then
                     If FixAlpha <> False Then
                         Dim oIcon As ICONINFO = New ICONINFO
@@ -151,7 +151,7 @@ Friend Class Form7
         End If
         ' 32bit check
         If System.Environment.OSVersion.Version.Major >= 5 Then
-            If System.Environment.OSVersion.Version.Minor >= 1 Then
+            If System.Environment.OSVersion.Version.Major > 5 Or System.Environment.OSVersion.Version.Minor >= 1 Then
                 If ColorDepth = 32 Then
                     If FixAlpha <> False Then
                         Dim oIcon As ICONINFO = New ICONINFO
@@ -178,8 +178,9 @@ Friend Class Form7
         Dim r As New Rectangle(0, 0, bmSource.Width, bmSource.Height)
         Dim bmDat As BitmapData = bmSource.LockBits(r, ImageLockMode.ReadOnly, bmSource.PixelFormat)
         Dim bmCopy As New Bitmap(bmDat.Width, bmDat.Height, bmDat.Stride, PixelFormat.Format32bppArgb, bmDat.Scan0)
+        ' The bytes are copied while they are locked: unlocked, they are no longer the bitmap's.
+        FixAlphaBitmap = bmCopy.Clone(r, PixelFormat.Format32bppArgb)
         bmSource.UnlockBits(bmDat)
-        FixAlphaBitmap = bmCopy
     End Function
     ''' <summary>
     ''' Opens and deletes a display DC on every read, so callers read it once per icon.
@@ -328,7 +329,7 @@ Friend Class Form7
         Dim j As Integer
         With lst
             For j = 0 To .Items.Count - 1
-                Dim varTemp As Object = Split(LCase(.Items(j)), ",")
+                Dim varTemp As Object = Split(LCase(.Items(j)), ",", 2)
                 ' Per-file types also reset strLast, so a following ordinary file of another type
                 ' starts a new entry.
                 If varTemp(0) = ".exe" Or varTemp(0) = ".ico" Or varTemp(0) = ".lnk" Then
@@ -376,8 +377,9 @@ Friend Class Form7
                         lngIiconIndex = FileTypeImageIndex(strExtension, "ext")
                         lvlDummy.ImageIndex = lngIiconIndex
                     End If
-                    strLastExt = strExtension
                 End If
+                ' A file with its own icon changes the index too, so the next file looks its type up.
+                strLastExt = strExtension
             Next
         End With
     End Sub
@@ -404,8 +406,9 @@ Friend Class Form7
                         lngIiconIndex = FileTypeImageIndex(strExtension, "ext")
                         lvlDummy.ImageIndex = lngIiconIndex
                     End If
-                    strLastExt = strExtension
                 End If
+                ' A file with its own icon changes the index too, so the next file looks its type up.
+                strLastExt = strExtension
             Next
         End With
     End Sub
@@ -457,7 +460,7 @@ Friend Class Form7
             Exit Sub
         End If
         ' The duplicate-name check is skipped only when editing and the name is unchanged.
-        If Text = "Edit content" And Text1.Text = Form1.ConList.SelectedNode.Text Then
+        If Text = "Edit content" AndAlso Text1.Text = Form1.ConList.SelectedNode.Text Then
         Else
             Call ProConn.Open()
             ProComm.CommandText = "SELECT CName FROM DDContents WHERE CName=?"

@@ -54,18 +54,19 @@ Public Class Gallery
             ProComm.CommandText = "SELECT * FROM DDGallery"
             ProComm.Connection = ProConn
             Dim Red As OleDb.OleDbDataReader = ProComm.ExecuteReader
-            ' Iter counts rows read, and each list item is given image index Iter.
+            ' Iter counts the pictures added, and each list item is given its own picture's index,
+            ' Iter - 1; a row without a picture gets none (-1).
             Dim Iter As Integer = 0
             Do While Red.Read
                 If IsDBNull(Red("GalImg".ToString)) = False Then
                     PhotoByte = CType(Red("GalImg".ToString), Byte())
                     ' ImgLst1 scales every picture to 128x128 for the thumbnails.
                     ImgLst1.Images.Add(Image.FromStream(New IO.MemoryStream(PhotoByte)), Color.Transparent)
+                    Iter += 1
                 End If
 
                 Application.DoEvents()
-                LView1.Items.Add(Red("GalTit".ToString), Iter)
-                Iter += 1
+                LView1.Items.Add(Red("GalTit".ToString), If(IsDBNull(Red("GalImg".ToString)), -1, Iter - 1))
             Loop
             ProConn.Close()
             ' With no rows, the form closes whether or not the user opens Form6 to add records.
@@ -76,8 +77,9 @@ Public Class Gallery
                 End If
                 Me.Close()
             End If
-        Catch
+        Catch ex As Exception
             ProConn.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
        
 
@@ -91,34 +93,42 @@ Public Class Gallery
         ' With no focused item there is no title to look up, so nothing opens.
         If LView1.FocusedItem Is Nothing Then Exit Sub
         ProConn.Open()
-        ProComm.Parameters.Clear()
-        ProComm.CommandText = "SELECT * FROM DDGallery WHERE GalTit=?"
-        ProComm.Parameters.AddWithValue("GalTit", LView1.FocusedItem.Text)
-        ProComm.Connection = ProConn
-        Dim Red As OleDb.OleDbDataReader = ProComm.ExecuteReader
-        ' ProComm is shared, so the parameter is removed to keep it out of the next command.
-        ProComm.Parameters.Clear()
-        Do While Red.Read
-            If IsDBNull(Red("GalImg".ToString)) = False Then
-                PhotoByte = CType(Red("GalImg".ToString), Byte())
-                FRMbmp = Image.FromStream(New IO.MemoryStream(PhotoByte))
-            End If
-            Dim FRM As New Form
-            FRM.BackgroundImage = FRMbmp
-            ' The window is the picture size plus 6 by 23 for the frame, so a 400x300 picture
-            ' gives a 406x323 window.
-            FRM.Size = New Point(FRMbmp.Size.Width + 6, FRMbmp.Size.Height + 23)
-            FRM.MaximizeBox = False
-            FRM.Text = LView1.FocusedItem.Text
-            FRM.StartPosition = FormStartPosition.CenterScreen
-            FRM.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
-            ' The reader and connection stay open until the picture window is closed.
-            FRM.ShowDialog()
-            Application.DoEvents()
-            ' Only the first row with a matching title is shown.
-            Exit Do
-        Loop
-        ProConn.Close()
+        Try
+            ProComm.Parameters.Clear()
+            ProComm.CommandText = "SELECT * FROM DDGallery WHERE GalTit=?"
+            ProComm.Parameters.AddWithValue("GalTit", LView1.FocusedItem.Text)
+            ProComm.Connection = ProConn
+            Dim Red As OleDb.OleDbDataReader = ProComm.ExecuteReader
+            ' ProComm is shared, so the parameter is removed to keep it out of the next command.
+            ProComm.Parameters.Clear()
+            Do While Red.Read
+                If IsDBNull(Red("GalImg".ToString)) = False Then
+                    PhotoByte = CType(Red("GalImg".ToString), Byte())
+                    FRMbmp = Image.FromStream(New IO.MemoryStream(PhotoByte))
+                Else
+                    ' A title without a picture has nothing to show.
+                    Exit Do
+                End If
+                Dim FRM As New Form
+                FRM.BackgroundImage = FRMbmp
+                ' The window is the picture size plus 6 by 23 for the frame, so a 400x300 picture
+                ' gives a 406x323 window.
+                FRM.Size = New Point(FRMbmp.Size.Width + 6, FRMbmp.Size.Height + 23)
+                FRM.MaximizeBox = False
+                FRM.Text = LView1.FocusedItem.Text
+                FRM.StartPosition = FormStartPosition.CenterScreen
+                FRM.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
+                ' The reader and connection stay open until the picture window is closed, and
+                ' the window is released then.
+                FRM.ShowDialog()
+                FRM.Dispose()
+                Application.DoEvents()
+                ' Only the first row with a matching title is shown.
+                Exit Do
+            Loop
+        Finally
+            ProConn.Close()
+        End Try
     End Sub
 
     Private Sub LView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LView1.DoubleClick

@@ -52,7 +52,7 @@ Public Class Help
                     ' Only the first matching row is shown.
                     Exit Do
                 Catch ex As Exception
-                    MsgBox(ex, MsgBoxStyle.Critical, "Error")
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                     Exit Do
 
                 End Try

@@ -14,8 +14,9 @@ Public Class Index
             .ConList.Refresh()
             .GetMaxCntnPgs(Trim(Me.List1.Text))
             ProConn.Open()
-            ' The page number is List2's position plus one: the third entry opens page 3.
-            CurrPage = Me.List2.SelectedIndex + 1
+            ' The page number is the one the entry shows: List2 is sorted as text, so "Page 10"
+            ' comes before "Page 2".
+            CurrPage = Mid(Me.List2.SelectedItem, 6)
             ' OleDb placeholders are positional, so parameters must be added in the order they
             ' appear: topic first, then page number.
             ProComm.CommandText = "SELECT * FROM DDPro WHERE proflist=? And pageno=?"
@@ -59,11 +60,14 @@ Public Class Index
         ProComm.Parameters.Clear()
         ProComm.Parameters.AddWithValue("?", Convert.ToString(Me.List1.SelectedItem))
         ProComm.Connection = ProConn
-        Dim ProDR As OleDbDataReader = ProComm.ExecuteReader
-        While ProDR.Read()
-            Me.List2.Items.Add("Page " + ProDR("pageno".ToString))
-        End While
-        ProConn.Close()
+        Try
+            Dim ProDR As OleDbDataReader = ProComm.ExecuteReader
+            While ProDR.Read()
+                Me.List2.Items.Add("Page " & ProDR("pageno".ToString))
+            End While
+        Finally
+            ProConn.Close()
+        End Try
         ProComm.Parameters.Clear()
     End Sub
     Private Sub List2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List2.SelectedIndexChanged

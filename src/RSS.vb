@@ -97,8 +97,10 @@ Public Class RSS
             ReDim DescTag(1)
             ReDim LinkTag(1)
             ReDim DateTag(1)
-            ItemStart(1) = 1
-            ItemStart(0) = InStr(ItemStart(1), RSSTxt.Text, CStr(List2.SelectedItem))
+            ' The item is found by its title tag, from the first item on: the same text elsewhere in
+            ' the feed is not the item.
+            ItemStart(1) = InStr(RSSTxt.Text, "<item>")
+            ItemStart(0) = InStr(ItemStart(1), RSSTxt.Text, "<title>" & CStr(List2.SelectedItem) & "</title>")
             If ItemStart(0) = 0 Then
                 Exit Sub
             End If
@@ -132,7 +134,7 @@ Public Class RSS
                 If Trim(RSSTxt.SelectedText) = "" Then
                     RSSDesc = "No Description found."
                 Else
-                    RSSDesc = RSSTxt.SelectedText
+                    RSSDesc = WebUtility.HtmlEncode(RSSTxt.SelectedText)
                 End If
             End If
 
@@ -161,12 +163,13 @@ Public Class RSS
         Panel3.BackgroundImage = DDImgLst.LoadImg("RSSTitle.jpg")
     End Sub
 
-    Private Sub GetRSSLink()
+    ' The feed's title is read on the window's thread, which starts this one.
+    Private Sub GetRSSLink(ByVal Title As Object)
         Try
             ProConn.Open()
             ProComm.CommandText = "SELECT * FROM DDRSS WHERE RSSTitle=?"
             ProComm.Parameters.Clear()
-            ProComm.Parameters.AddWithValue("@RSSTitle", CStr(List1.SelectedItem) & "")
+            ProComm.Parameters.AddWithValue("@RSSTitle", CStr(Title) & "")
             ProComm.Connection = ProConn
             Dim ProReader As OleDbDataReader = ProComm.ExecuteReader
             ProComm.Parameters.Clear()
@@ -213,7 +216,7 @@ Public Class RSS
             RSSThread.Abort()
         End If
         RSSThread = New System.Threading.Thread(AddressOf GetRSSLink)
-        RSSThread.Start()
+        RSSThread.Start(List1.SelectedItem)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

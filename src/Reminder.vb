@@ -70,7 +70,7 @@ Public Class Reminder
             RemComm.CommandText = "SELECT * FROM DDRem WHERE RemUser=? AND RemSubject=?"
             RemComm.Parameters.Clear()
             RemComm.Parameters.AddWithValue("@RemUser", UCase(UserRecog))
-            RemComm.Parameters.AddWithValue("@RemSubject", Me.Subj.Text)
+            RemComm.Parameters.AddWithValue("@RemSubject", Trim(Me.Subj.Text))
             RemComm.Connection = AccConn
             Dim ObjReader As OleDbDataReader = RemComm.ExecuteReader()
             RemComm.Parameters.Clear()
@@ -92,7 +92,7 @@ Public Class Reminder
             Dim cmdAddNote As New OleDbCommand
             cmdAddNote.CommandText = "Insert Into DDRem (RemUser,RemSubject,RemSecure,RemInfo,RemY,RemM,RemD) Values (?, ?, ?, ?, ?, ?, ?)"
             cmdAddNote.Parameters.AddWithValue("@RemUser", UCase(UserRecog))
-            cmdAddNote.Parameters.AddWithValue("@RemSubject", Me.Subj.Text)
+            cmdAddNote.Parameters.AddWithValue("@RemSubject", Trim(Me.Subj.Text))
             cmdAddNote.Parameters.AddWithValue("@RemSecure", Secure)
             cmdAddNote.Parameters.AddWithValue("@RemInfo", Me.Descript.Text)
             cmdAddNote.Parameters.AddWithValue("@RemY", RemY)
@@ -141,6 +141,12 @@ Public Class Reminder
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ' A subject another reminder of this user has is refused, as when adding.
+        Dim Taken As Integer = Me.List1.FindStringExact(Trim(Me.Subj.Text))
+        If Taken <> -1 And Taken <> Me.List1.SelectedIndex Then
+            MsgBox("There is already reminder has the same subject name." & Chr(13) & "Please choose another subject name.", MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
         Dim Secure As String
         If Me.Check1.Checked = True Then
             Secure = "1"
@@ -173,7 +179,7 @@ Public Class Reminder
         cmdUpdNote.Connection.Close()
         ' The list entry takes the new subject so that later saves and deletes match the renamed
         ' row.
-        Me.List1.Items(Me.List1.SelectedIndex) = Me.Subj.Text
+        Me.List1.Items(Me.List1.SelectedIndex) = Trim(Me.Subj.Text)
         MsgBox("Reminder saved.")
     End Sub
 

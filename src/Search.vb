@@ -95,9 +95,9 @@ Public Class Search
 
                 If CheckBox1.Checked = True And CheckBox2.Checked = True Then
 
-                    ' A whole word must have a space or vbCr on each side. Each of the four
-                    ' combinations is tried.
-                    If InStr(TRTF.Text, " " & Srch.Text & " ") Or InStr(TRTF.Text, " " & Srch.Text & vbCr) Or InStr(TRTF.Text, vbCr & Srch.Text & " ") Or InStr(TRTF.Text, vbCr & Srch.Text & vbCr) Then
+                    ' A whole word must have a space or a line break (vbLf in the page's text) on
+                    ' each side. Each of the four combinations is tried.
+                    If InStr(TRTF.Text, " " & Srch.Text & " ") Or InStr(TRTF.Text, " " & Srch.Text & vbLf) Or InStr(TRTF.Text, vbLf & Srch.Text & " ") Or InStr(TRTF.Text, vbLf & Srch.Text & vbLf) Then
 
                         StrtSrch = InStr(TRTF.Text, " " & Srch.Text & " ")
 
@@ -129,7 +129,7 @@ Public Class Search
 
                 ElseIf CheckBox1.Checked = False And CheckBox2.Checked = True Then
 
-                    If InStr(UCase(TRTF.Text), " " & UCase(Srch.Text) & " ") Or InStr(UCase(TRTF.Text), " " & UCase(Srch.Text) & vbCr) Or InStr(UCase(TRTF.Text), vbCr & UCase(Srch.Text) & " ") Or InStr(UCase(TRTF.Text), vbCr & UCase(Srch.Text) & vbCr) Then
+                    If InStr(UCase(TRTF.Text), " " & UCase(Srch.Text) & " ") Or InStr(UCase(TRTF.Text), " " & UCase(Srch.Text) & vbLf) Or InStr(UCase(TRTF.Text), vbLf & UCase(Srch.Text) & " ") Or InStr(UCase(TRTF.Text), vbLf & UCase(Srch.Text) & vbLf) Then
 
                         StrtSrch = InStr(UCase(TRTF.Text), " " & UCase(Srch.Text) & " ")
 
@@ -164,6 +164,7 @@ Public Class Search
             End While
 
             ProConn.Close()
+            TRTF.Dispose()
 
             If CSrch.Items.Count = 0 Then
 
@@ -308,7 +309,7 @@ Public Class Search
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
         ' 13 is the Enter key.
-        If KeyAscii = 13 Then
+        If KeyAscii = 13 And Button1.Enabled Then
             Button1_Click(Button1, New System.EventArgs)
         End If
 

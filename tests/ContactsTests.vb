@@ -50,11 +50,18 @@ Public Class ContactsTests
                    Dim Shown() As Object = Nothing
                    Book.List1.SelectedItem = "Ann"
                    Ui.Dialogs("AddContact") = Sub(W)
-                                                  Shown = DirectCast(W, AddContact).MoreConLst.Items.Cast(Of Object).ToArray()
+                                                  Dim F As AddContact = DirectCast(W, AddContact)
+                                                  Shown = F.MoreConLst.Items.Cast(Of Object).ToArray()
+                                                  ' A line deleted after the type was changed goes from its own type.
+                                                  F.MoreConLst.SelectedItem = "E-mail: ann@b.org"
+                                                  F.Combo3.SelectedItem = "Telephone"
+                                                  F.Button15.PerformClick()
                                                   Entry("Anna")(W)
                                               End Sub
                    Ui.Invoke(Book, "Button8_Click")
                    Assert.Equal(New Object() {"Telephone: 555-1234", "E-mail: ann@a.org", "E-mail: ann@b.org"}, Shown)
+                   Assert.Contains("555-1234", Book.Text1.Lines)
+                   Assert.DoesNotContain("ann@b.org", Book.Text1.Lines)
                    Assert.Equal(New Object() {"Anna", "Bob"}, Book.List1.Items.Cast(Of Object).ToArray())
                    Assert.Equal("Anna", Book.Label3.Text)
 
@@ -63,7 +70,7 @@ Public Class ContactsTests
                    Ui.Invoke(Book, "Button1_Click")
                    Assert.Equal(New Object() {"Bob"}, Book.List1.Items.Cast(Of Object).ToArray())
                    Book.SrchBy.SelectedItem = "E-mail"
-                   Book.SrchFor.Text = "B.ORG"
+                   Book.SrchFor.Text = "A.ORG"
                    Ui.Invoke(Book, "Button1_Click")
                    Assert.Equal(New Object() {"Anna"}, Book.List1.Items.Cast(Of Object).ToArray())
 

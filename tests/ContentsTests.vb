@@ -127,6 +127,33 @@ Public Class ContentsTests
                            Assert.Equal("one", Main.Text1.Text)
                            Assert.Equal("Page: 1 of 2", Main.Label2.Text)
                            Assert.Equal(New String() {"1", "2"}, Rows("dan", "SELECT pageno FROM DDPro WHERE proflist = 'My diary' ORDER BY pageno").ToArray())
+
+                           ' Index opens the page its entry names, "Page 10" listed before "Page 2".
+                           For Page As Integer = 3 To 10
+                               Ui.Invoke(Main, "Command7_LinkClicked")
+                               Main.Text1.Text = "page " & Page
+                               Ui.Invoke(Main, "Command12_Click")
+                           Next
+                           Ui.Dialogs("Index") = Sub(F)
+                                                     Dim W As Index = DirectCast(F, Index)
+                                                     W.List2.SelectedItem = "Page 10"
+                                                     Ui.Invoke(W, "Button1_Click")
+                                                 End Sub
+                           Ui.Invoke(Main, "IndexMenuItem_Click")
+                           Assert.Equal("page 10", Main.Text1.Text)
+                           Assert.Equal("Page: 10 of 10", Main.Label2.Text)
+
+                           ' A save that fails is told, and the next one saves.
+                           Dim UserFile As String = Path.Combine(Diary.Folder, "Data", "DAN.DAT")
+                           File.Move(UserFile, UserFile & ".away")
+                           Main.Text1.Text = "ten"
+                           Ui.Invoke(Main, "Command12_Click")
+                           Assert.Equal("Not saved", Main.Status.Text)
+                           Assert.Equal(Cursors.Arrow, Main.Cursor)
+                           File.Move(UserFile & ".away", UserFile)
+                           Ui.Invoke(Main, "Command12_Click")
+                           Assert.Equal("Saved", Main.Status.Text)
+                           Assert.Equal(1, Rows("dan", "SELECT pageno FROM DDPro WHERE profpage LIKE '%ten%'").Count)
                        End Sub)
     End Sub
 
@@ -187,5 +214,20 @@ Public Class ContentsTests
                             Assert.Equal("Page: 1 of 1", Main.Label2.Text)
                             Assert.Equal(New String() {"My diary|1"}, Rows("erin", "SELECT CName, (SELECT count(*) FROM DDPro WHERE proflist = CName) FROM DDContents").ToArray())
                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFileAfterOneWithItsOwnIconTakesTheIconOfItsType()
+        Diary.NewFolder()
+        Dim Files As New ListView
+        For Each Name As String In New String() {"a.txt", "b.exe", "c.txt"}
+            Dim Copy As String = Path.Combine(Diary.Folder, Name)
+            File.Copy(Path.Combine(Diary.Folder, "List Icons", "Default.ico"), Copy)
+            Files.Items.Add(Name).Tag = Copy
+        Next
+        Using W As New Form7
+            W.GetFileIcons(Files)
+        End Using
+        Assert.Equal(New Integer() {1, 0, 1}, Files.Items.Cast(Of ListViewItem).Select(Function(I) I.ImageIndex).ToArray())
     End Sub
 End Class

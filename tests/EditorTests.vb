@@ -195,7 +195,8 @@ Public Class EditorTests
         ContentsTests.OnDiary("jon", Sub(Main)
                                          Page(Main, "big BIGGER")
                                          Ui.Invoke(Main, "Command7_LinkClicked")
-                                         Page(Main, "Big")
+                                         ' A whole word may begin or end a line.
+                                         Page(Main, "Note" & vbLf & "Big")
                                          Ui.Invoke(Main, "Button3_LinkClicked")
                                          Dim S As Search = DigitalDiary.My.MyProject.Forms.Search
                                          S.CheckBox3.Checked = True
@@ -209,7 +210,7 @@ Public Class EditorTests
                                              Found.Add(S.Rslt.Text & " " & Main.Text1.Text)
                                              Marked.Add(Painted(Main, Color.Yellow))
                                          Next
-                                         Assert.Equal(New String() {"Found result 1 of 2 big BIGGER", "Found result 1 of 1 big BIGGER", "Found result 1 of 2 big BIGGER", "Found result 1 of 1 Big"}, Found.ToArray())
+                                         Assert.Equal(New String() {"Found result 1 of 2 big BIGGER", "Found result 1 of 1 big BIGGER", "Found result 1 of 2 big BIGGER", "Found result 1 of 1 Note" & vbLf & "Big"}, Found.ToArray())
                                          Assert.True(Marked(0) > Marked(1))
                                          Assert.Equal(Marked(1), Marked(2))
                                          S.Close()

@@ -33,6 +33,9 @@ Public Class GalleryTests
                    Dim O As Form6 = DigitalDiary.My.MyProject.Forms.Form6
                    O.Show()
                    Ui.Messages.Clear()
+                   ' A title added on the Gallery tab with no picture chosen keeps none.
+                   O.GalleryTxt.Text = "Blank"
+                   Ui.Invoke(O, "Button23_Click")
                    UiSteps.Pick(OfileDia, Picture("red.png", Color.Red))
                    Ui.Invoke(O, "Button22_Click")
                    O.GalleryTxt.Text = ""
@@ -56,22 +59,37 @@ Public Class GalleryTests
                    Ui.Invoke(O, "Button6_Click")
                    O.GalleryLst.SelectedItem = "Red"
                    Ui.Invoke(O, "Button24_Click")
+                   ' The title without a picture, chosen after one with it and saved, keeps none.
+                   O.GalleryLst.SelectedItem = "Lime"
+                   O.GalleryLst.SelectedItem = "Blank"
+                   Ui.Invoke(O, "Button6_Click")
+                   Assert.Null(O.GalleryPic.BackgroundImage)
                    Assert.Equal({"You must enter a title for the file which will be in the gallery.", "This title is already taken.", "Do you want to save changes?"}, Ui.Messages.ToArray())
-                   Assert.Equal({"Lime"}, UiSteps.Query("ALICE.DAT", "SELECT GalTit FROM DDGallery").ToArray())
+                   Assert.Equal({"Blank", "Lime"}, UiSteps.Query("ALICE.DAT", "SELECT GalTit FROM DDGallery").ToArray())
+                   Assert.Equal({"Blank"}, UiSteps.Query("ALICE.DAT", "SELECT GalTit FROM DDGallery WHERE GalImg IS NULL").ToArray())
 
                    Ui.Invoke(Main, "Button16_LinkClicked")
                    Dim Window As Gallery = Gallery.DefInstance
-                   Assert.Equal({"Lime"}, Window.LView1.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+                   Assert.Equal({"Blank", "Lime"}, Window.LView1.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+                   Assert.Equal({-1, 0}, Window.LView1.Items.Cast(Of ListViewItem).Select(Function(I) I.ImageIndex).ToArray())
                    Assert.Equal(1, Window.ImgLst1.Images.Count)
                    Dim Shown As Form = Nothing
-                   Ui.Dialogs("Form") = Sub(F)
-                                            Shown = F
-                                            F.DialogResult = DialogResult.Cancel
-                                        End Sub
-                   Window.LView1.Items(0).Focused = True
+                   Dim Answer As Action(Of Form) = Sub(F)
+                                                       Shown = F
+                                                       F.DialogResult = DialogResult.Cancel
+                                                   End Sub
+                   Ui.Dialogs("Form") = Answer
+                   Window.LView1.Items(1).Focused = True
                    Ui.Invoke(Window, "LView1_DoubleClick")
                    Assert.Equal("Lime", Shown.Text)
                    Assert.Equal(New Size(40, 30), Shown.BackgroundImage.Size)
+                   ' The title without a picture opens no window.
+                   Shown = Nothing
+                   Ui.Dialogs("Form") = Answer
+                   Window.LView1.Items(0).Focused = True
+                   Ui.Invoke(Window, "LView1_DoubleClick")
+                   Ui.Dialogs.Remove("Form")
+                   Assert.Null(Shown)
                    Window.Close()
                    UiSteps.Fresh()
                End Sub)

@@ -41,11 +41,16 @@ Public Class HelpTests
                    DigitalDiary.My.MyProject.Forms.CheckIn.Tag = Nothing
                    Ui.Dialogs("CheckIn") = Register
                    Ui.Invoke(Main, "Button6_LinkClicked")
-                   Ui.Dialogs("CheckIn") = Register
+                   ' The reminder's registration window closed by its close box: the clock goes on.
+                   Ui.Dialogs("CheckIn") = Sub(F)
+                                               Shown += 1
+                                               F.Close()
+                                           End Sub
                    NAG = False
                    NAGR = CInt(Format(Now, "mm")) - 5
                    Ui.Invoke(Main, "Timer1_Tick")
                    Assert.Equal(2, Shown)
+                   Assert.True(Main.Timer1.Enabled)
                    Assert.Equal("This program is unregistered." & Chr(13) & "Do you want to register?", Ui.Messages.Last())
 
                    Dim Log As String = Path.Combine(Diary.Folder, "opened.log")

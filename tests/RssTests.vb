@@ -21,7 +21,7 @@ Public Class RssTests
                    Dim Main As Form1 = AccountTests.LogIn("alice", "pw")
                    Dim Feed As String = "<rss><channel><title>News</title>" &
                        Item("First", "<link>http://127.0.0.1/1</link><pubDate>Mon, 14 Dec 2026</pubDate><description>First.</description>") &
-                       Item("Second", "<link>http://127.0.0.1/2</link><pubDate>Tue, 15 Dec 2026</pubDate><description>Second.</description>") &
+                       Item("Second", "<link>http://127.0.0.1/2</link><pubDate>Tue, 15 Dec 2026</pubDate><description>Second &lt;b&gt;item&lt;/b&gt;.</description>") &
                        Item("Third", "<link>http://127.0.0.1/3</link><pubDate>Wed, 16 Dec 2026</pubDate><description>Third.</description>") &
                        "</channel></rss>"
                    Dim Server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -74,7 +74,8 @@ Public Class RssTests
                    Window.List2.SelectedItem = "Second"
                    Assert.Contains("Date: Tue, 15 Dec 2026", Page)
                    Assert.Contains(">Second<", Page)
-                   Assert.Contains("<td>Second.</td>", Page)
+                   ' The description's markup is shown as its text.
+                   Assert.Contains("<td>Second &lt;b&gt;item&lt;/b&gt;.</td>", Page)
                    Dim Temp As String = Window.RSSPage.LocationURL
                    Ui.Invoke(Window, "Button2_Click")
                    Assert.Equal("http://127.0.0.1/2", Window.RSSPage.LocationURL)

@@ -47,7 +47,7 @@ Partial Public Class DorviZoColorPicker
         e.ItemHeight = 16
     End Sub
 
-    Private Sub _SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SelectedIndexChanged
+    Private Sub DorviZoColorPicker_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SelectedIndexChanged
         If Me.SelectedIndex >= 0 Then
             ' Items hold names, so the colour is rebuilt from the name; with no selection (-1) the
             ' previous colour is kept.

@@ -356,7 +356,7 @@ Partial Friend Class Form1
         Status.Text = ToolTip1.GetToolTip(TipText)
     End Sub
 
-    Private Sub Panel2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBox1.MouseEnter
+    Private Sub PBox1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBox1.MouseEnter
         ' Leaving a button for this area puts back the last real status instead of the hint.
         Status.Text = MainStatus
     End Sub

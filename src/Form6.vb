@@ -770,7 +770,7 @@ Friend Class Form6
         End If
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabsControl.SelectedIndexChanged
+    Private Sub TabsControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabsControl.SelectedIndexChanged
         'Refreshing the photo to avoid database errors
         Select Case TabsControl.SelectedTab.Text
             Case "Gallery"

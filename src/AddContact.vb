@@ -52,18 +52,18 @@ Public Class AddContact
     ''' </summary>
     Private Sub GRPToItem(ByVal GRPStr As String, ByVal GRPLst As ListBox)
         GRPLst.Items.Clear()
-        Dim AA As New TextBox
-        Dim BB(1) As Integer
-        AA.Text = GRPStr
-        BB(1) = 1
+        Dim GRPTxt As New TextBox
+        Dim Pos(1) As Integer
+        GRPTxt.Text = GRPStr
+        Pos(1) = 1
         Do
-            BB(0) = InStr(BB(1), AA.Text, " /+/ ")
-            If BB(0) = 0 Then Exit Do
+            Pos(0) = InStr(Pos(1), GRPTxt.Text, " /+/ ")
+            If Pos(0) = 0 Then Exit Do
             ' InStr positions are 1-based and Select is 0-based. For "123 /+/ ", the separator is
             ' found at 4, giving Select(0, 3) = "123", and the next search starts at 4 + 5 = 9.
-            AA.Select(BB(1) - 1, BB(0) - BB(1))
-            GRPLst.Items.Add(AA.SelectedText)
-            BB(1) = BB(0) + 5
+            GRPTxt.Select(Pos(1) - 1, Pos(0) - Pos(1))
+            GRPLst.Items.Add(GRPTxt.SelectedText)
+            Pos(1) = Pos(0) + 5
         Loop
     End Sub
 

@@ -34,12 +34,12 @@ Public Class Contacts
         While dr.Read
             ' Each field gets its own RichTextBox so that its Rtf can be spliced into the combined
             ' document below.
-            Dim RTBtemp, RTBCell, RTBTele, RTBEMails, RTBOthers, RTBData As New RichTextBox
-            RTBtemp.Text = NullHelp(dr("ConBirth"))
-            RTBData.Text = NullHelp(dr("ConRelation"))
+            Dim RTBBirth, RTBCell, RTBTele, RTBEMails, RTBOthers, RTBRelation As New RichTextBox
+            RTBBirth.Text = NullHelp(dr("ConBirth"))
+            RTBRelation.Text = NullHelp(dr("ConRelation"))
 
-            If Trim(RTBtemp.Text) = "" Then RTBtemp.Text = "Not Mentioned"
-            If Trim(RTBData.Text) = "" Then RTBData.Text = "Not Mentioned"
+            If Trim(RTBBirth.Text) = "" Then RTBBirth.Text = "Not Mentioned"
+            If Trim(RTBRelation.Text) = "" Then RTBRelation.Text = "Not Mentioned"
 
             GRPToItem(NullHelp(dr("ConTele")), RTBTele)
             GRPToItem(NullHelp(dr("ConCell")), RTBCell)
@@ -52,8 +52,8 @@ Public Class Contacts
             If Trim(RTBCell.Text) = "" Then RTBCell.Text = "Not Mentioned" & vbCrLf
             If Trim(RTBEMails.Text) = "" Then RTBEMails.Text = "Not Mentioned" & vbCrLf
             If Trim(RTBOthers.Text) = "" Then RTBOthers.Text = "Not Mentioned" & vbCrLf
-            Text1.Rtf = "{\rtf1\fbidis\ansi\ansicpg1256\deff0\deflang3073{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}{\colortbl ;\red255\green0\blue0;}\viewkind4\uc1\pard\ltrpar\cf1\b\f0\fs17 Birth:\cf0\par" & RTBtemp.Rtf & "\par\cf1 Relation:\cf0\par" & RTBData.Rtf & "\par\cf1 Telephone:\cf0\par" & RTBTele.Rtf & "\cf1 Cell phone:\cf0\par" & RTBCell.Rtf & "\cf1 E-Mails:\cf0\par" & RTBEMails.Rtf & "\cf1 Other info:\cf0\par" & "\pard\ltrpar" & RTBOthers.Rtf & "\b0\fs17}"
-            RTBtemp.Dispose() : RTBCell.Dispose() : RTBTele.Dispose() : RTBEMails.Dispose() : RTBOthers.Dispose() : RTBData.Dispose()
+            Text1.Rtf = "{\rtf1\fbidis\ansi\ansicpg1256\deff0\deflang3073{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}{\colortbl ;\red255\green0\blue0;}\viewkind4\uc1\pard\ltrpar\cf1\b\f0\fs17 Birth:\cf0\par" & RTBBirth.Rtf & "\par\cf1 Relation:\cf0\par" & RTBRelation.Rtf & "\par\cf1 Telephone:\cf0\par" & RTBTele.Rtf & "\cf1 Cell phone:\cf0\par" & RTBCell.Rtf & "\cf1 E-Mails:\cf0\par" & RTBEMails.Rtf & "\cf1 Other info:\cf0\par" & "\pard\ltrpar" & RTBOthers.Rtf & "\b0\fs17}"
+            RTBBirth.Dispose() : RTBCell.Dispose() : RTBTele.Dispose() : RTBEMails.Dispose() : RTBOthers.Dispose() : RTBRelation.Dispose()
 
             If IsDBNull(dr("ConPhoto".ToString)) Then
                 ConPhoto.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
@@ -82,18 +82,18 @@ Public Class Contacts
     ''' "a" and "bc".
     ''' </summary>
     Private Sub GRPToItem(ByVal GRPStr As String, ByVal OutputStr As RichTextBox)
-        Dim TempTxt As New TextBox
-        Dim Temp(1) As Integer
-        TempTxt.Text = GRPStr
-        Temp(1) = 1
+        Dim GRPTxt As New TextBox
+        Dim Pos(1) As Integer
+        GRPTxt.Text = GRPStr
+        Pos(1) = 1
         While True
-            Temp(0) = InStr(Temp(1), TempTxt.Text, " /+/ ")
-            If Temp(0) = 0 Then Exit While
+            Pos(0) = InStr(Pos(1), GRPTxt.Text, " /+/ ")
+            If Pos(0) = 0 Then Exit While
             ' InStr positions are 1-based but Select takes a 0-based start, hence the minus one.
-            TempTxt.Select(Temp(1) - 1, Temp(0) - Temp(1))
-            OutputStr.Text &= TempTxt.SelectedText & vbCrLf
+            GRPTxt.Select(Pos(1) - 1, Pos(0) - Pos(1))
+            OutputStr.Text &= GRPTxt.SelectedText & vbCrLf
             ' Skips the five separator characters to begin the next item.
-            Temp(1) = Temp(0) + 5
+            Pos(1) = Pos(0) + 5
         End While
 
     End Sub
@@ -129,21 +129,21 @@ Public Class Contacts
         List1.Items.Clear()
         Dim dr As OleDb.OleDbDataReader
         Dim SrchSubj As String = CStr(SrchBy.SelectedItem)
-        Dim MyItem As String
+        Dim SrchField As String
 
 
         Select Case SrchSubj
             Case "Name"
-                MyItem = "ConName"
+                SrchField = "ConName"
 
             Case "Cell phone"
-                MyItem = "ConCell"
+                SrchField = "ConCell"
 
             Case "Telephone"
-                MyItem = "ConTele"
+                SrchField = "ConTele"
 
             Case "E-mail"
-                MyItem = "ConEmail"
+                SrchField = "ConEmail"
 
 
         End Select
@@ -156,7 +156,7 @@ Public Class Contacts
         While dr.Read
             ' Case-insensitive substring match on the chosen column. All rows are read and
             ' filtered here.
-            If InStr(NullHelp(dr(MyItem)), Trim(SrchFor.Text), CompareMethod.Text) = 0 Then
+            If InStr(NullHelp(dr(SrchField)), Trim(SrchFor.Text), CompareMethod.Text) = 0 Then
 
             Else
                 List1.Items.Add(dr("ConName"))

@@ -29,7 +29,7 @@ Partial Public Class DorviZoColorPicker
     Private fontColorName As Font
     Private borderPen As Pen
     Private textBrush As SolidBrush
-    Private now As Color
+    Private itemColor As Color
 
     '/ Forces the ColorPicker to load all colors
     Public Sub ReloadColors()
@@ -59,9 +59,9 @@ Partial Public Class DorviZoColorPicker
     Private Sub DorviZoColorPicker_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
         e.DrawBackground()
         If e.Index < 0 Then Exit Sub
-        now = Color.FromName(Items(e.Index))
+        itemColor = Color.FromName(Items(e.Index))
         colorRect = New Rectangle(e.Bounds.Left + 2, e.Bounds.Top + 2, 22, e.Bounds.Height - 4)
-        Using swatch As New SolidBrush(now)
+        Using swatch As New SolidBrush(itemColor)
             e.Graphics.FillRectangle(swatch, colorRect)
         End Using
         e.Graphics.DrawRectangle(borderPen, colorRect)

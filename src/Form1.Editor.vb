@@ -184,26 +184,26 @@ Partial Friend Class Form1
         ' The stored page text is the trimmed CommaTXT text after PComma, not Text1.Rtf itself.
         PComma(Text1.Rtf)
         Label6.Text = "Last update: " & Format(Now(), "M/d/yyyy h:mm tt")
-        Dim Z As New OleDbCommand
+        Dim SaveComm As New OleDbCommand
         ' OLE DB binds "?" placeholders by position, not by name. The four AddWithValue calls must
         ' stay in this order: lastupd, profpage, pageno, proflist.
-        Z.CommandText = "Update DDPro Set lastupd=?, profpage=? WHERE pageno=? AND proflist=?"
-        Z.Parameters.AddWithValue("@lastupd", Label6.Text)
-        Z.Parameters.AddWithValue("@profpage", Trim(CommaTXT.Text))
+        SaveComm.CommandText = "Update DDPro Set lastupd=?, profpage=? WHERE pageno=? AND proflist=?"
+        SaveComm.Parameters.AddWithValue("@lastupd", Label6.Text)
+        SaveComm.Parameters.AddWithValue("@profpage", Trim(CommaTXT.Text))
         ' The row is identified by the current page number together with Label8's text.
-        Z.Parameters.AddWithValue("@pageno", CurrPage)
-        Z.Parameters.AddWithValue("@proflist", Label8.Text)
-        Z.Connection = ProConn
+        SaveComm.Parameters.AddWithValue("@pageno", CurrPage)
+        SaveComm.Parameters.AddWithValue("@proflist", Label8.Text)
+        SaveComm.Connection = ProConn
         ' A failed update is told, and leaves the diary closed for the next save.
         Try
-            Z.Connection().Open()
-            Z.ExecuteNonQuery()
+            SaveComm.Connection().Open()
+            SaveComm.ExecuteNonQuery()
             Status.Text = "Saved"
         Catch Exp As Exception
             Status.Text = "Not saved"
             MsgBox(Exp.Message, MsgBoxStyle.Critical, "Error")
         Finally
-            Z.Connection().Close()
+            SaveComm.Connection().Close()
         End Try
         Cursor = Cursors.Arrow
         Text1.Focus()
@@ -640,20 +640,20 @@ Partial Friend Class Form1
 
 
     Private Sub Form1_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
-        Dim PBC(2) As Integer
+        Dim Area(2) As Integer
         ' The left picture column stays 147 wide. The top panel takes the rest of the width.
         PBox1.Size = New Size(147, Me.Height + 5)
         Panel1.Size = New Size(Me.Width - 147, 43)
         '##########################################################
         '        Oprates the while Window controls chars
         '##########################################################
-        PBC(0) = Me.Width - 176
-        PBC(1) = Me.Height - 86
+        Area(0) = Me.Width - 176
+        Area(1) = Me.Height - 86
         ' 142 = 136 for Panel9 + a 6-unit gap. Panel8 and Panel9 together then span the same
         ' height as Panel3.
-        Panel8.Size = New Size((PBC(0) * 40) / 100, PBC(1) - 142)
+        Panel8.Size = New Size((Area(0) * 40) / 100, Area(1) - 142)
         Panel3.Location = New Point(Panel8.Location.X + Panel8.Size.Width + 8, 49)
-        Panel3.Size = New Size((PBC(0) * 60) / 100, PBC(1))
+        Panel3.Size = New Size((Area(0) * 60) / 100, Area(1))
         Panel9.Location = New Point(152, Panel8.Location.Y + Panel8.Size.Height + 6)
         Panel9.Size = New Size(Panel8.Size.Width, 136)
     End Sub

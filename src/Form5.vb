@@ -32,12 +32,12 @@ Public Class Form5
     End Sub
     Public Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim isPresent As IDataObject = Clipboard.GetDataObject
-            For chkDataPresent = 0 To HCBList.Items.Count - 1
+            Dim ClipData As IDataObject = Clipboard.GetDataObject
+            For I = 0 To HCBList.Items.Count - 1
                 ' An item counts as already inserted when the copied text, padded with spaces,
                 ' occurs inside it padded likewise: with "buy milk today" stored, copying "milk"
                 ' is refused. A nonzero InStr position is treated as True.
-                If InStr(" " + HCBList.Items.Item(chkDataPresent) + " ", " " & CStr(isPresent.GetData(DataFormats.Text)) & " ") Then
+                If InStr(" " + HCBList.Items.Item(I) + " ", " " & CStr(ClipData.GetData(DataFormats.Text)) & " ") Then
                     ' Feedback goes to a message box while the form is shown, otherwise to a tray
                     ' balloon.
                     If Me.Visible Then
@@ -49,9 +49,9 @@ Public Class Form5
                     GoTo 1
                 End If
             Next
-            If isPresent.GetDataPresent(DataFormats.Text) Then
-                HCBList.Items.Add(CStr(isPresent.GetData(DataFormats.Text)))
-                Me.List1.Items.Add(CStr(isPresent.GetData(DataFormats.Text)))
+            If ClipData.GetDataPresent(DataFormats.Text) Then
+                HCBList.Items.Add(CStr(ClipData.GetData(DataFormats.Text)))
+                Me.List1.Items.Add(CStr(ClipData.GetData(DataFormats.Text)))
             Else
                 GoTo 1
             End If

@@ -362,20 +362,20 @@ Friend Class Form7
             Dim lvlDummy As ListViewItem
             Dim strExtension As String
             Dim strLastExt As String
-            Dim lngIiconIndex As Integer
+            Dim lngIconIndex As Integer
             For Each lvlDummy In .Items
                 strExtension = System.IO.Path.GetExtension(LCase(lvlDummy.Text))
                 ' Files with their own icon are matched by full path (Tag). Other files are
                 ' matched by extension, and the last index is reused while the extension repeats.
                 If strExtension = ".exe" Or strExtension = ".ico" Or strExtension = ".lnk" Then
-                    lngIiconIndex = FileTypeImageIndex(CStr(lvlDummy.Tag), "file")
-                    lvlDummy.ImageIndex = lngIiconIndex
+                    lngIconIndex = FileTypeImageIndex(CStr(lvlDummy.Tag), "file")
+                    lvlDummy.ImageIndex = lngIconIndex
                 Else
                     If strExtension = strLastExt Then
-                        lvlDummy.ImageIndex = lngIiconIndex
+                        lvlDummy.ImageIndex = lngIconIndex
                     Else
-                        lngIiconIndex = FileTypeImageIndex(strExtension, "ext")
-                        lvlDummy.ImageIndex = lngIiconIndex
+                        lngIconIndex = FileTypeImageIndex(strExtension, "ext")
+                        lvlDummy.ImageIndex = lngIconIndex
                     End If
                 End If
                 ' A file with its own icon changes the index too, so the next file looks its type up.
@@ -393,18 +393,18 @@ Friend Class Form7
             Dim lvlDummy As ListViewItem
             Dim strExtension As String
             Dim strLastExt As String
-            Dim lngIiconIndex As Integer
+            Dim lngIconIndex As Integer
             For Each lvlDummy In .Items
                 strExtension = System.IO.Path.GetExtension(LCase(lvlDummy.Text))
                 If strExtension = ".exe" Or strExtension = ".ico" Or strExtension = ".lnk" Then
-                    lngIiconIndex = FileTypeImageIndex(CStr(lvlDummy.Tag), "file")
-                    lvlDummy.ImageIndex = lngIiconIndex
+                    lngIconIndex = FileTypeImageIndex(CStr(lvlDummy.Tag), "file")
+                    lvlDummy.ImageIndex = lngIconIndex
                 Else
                     If strExtension = strLastExt Then
-                        lvlDummy.ImageIndex = lngIiconIndex
+                        lvlDummy.ImageIndex = lngIconIndex
                     Else
-                        lngIiconIndex = FileTypeImageIndex(strExtension, "ext")
-                        lvlDummy.ImageIndex = lngIiconIndex
+                        lngIconIndex = FileTypeImageIndex(strExtension, "ext")
+                        lvlDummy.ImageIndex = lngIconIndex
                     End If
                 End If
                 ' A file with its own icon changes the index too, so the next file looks its type up.

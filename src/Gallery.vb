@@ -53,20 +53,20 @@ Public Class Gallery
             ProConn.Open()
             ProComm.CommandText = "SELECT * FROM DDGallery"
             ProComm.Connection = ProConn
-            Dim Red As OleDb.OleDbDataReader = ProComm.ExecuteReader
+            Dim GalDR As OleDb.OleDbDataReader = ProComm.ExecuteReader
             ' Iter counts the pictures added, and each list item is given its own picture's index,
             ' Iter - 1; a row without a picture gets none (-1).
             Dim Iter As Integer = 0
-            Do While Red.Read
-                If IsDBNull(Red("GalImg".ToString)) = False Then
-                    PhotoByte = CType(Red("GalImg".ToString), Byte())
+            Do While GalDR.Read
+                If IsDBNull(GalDR("GalImg".ToString)) = False Then
+                    PhotoByte = CType(GalDR("GalImg".ToString), Byte())
                     ' ImgLst1 scales every picture to 128x128 for the thumbnails.
                     ImgLst1.Images.Add(Image.FromStream(New IO.MemoryStream(PhotoByte)), Color.Transparent)
                     Iter += 1
                 End If
 
                 Application.DoEvents()
-                LView1.Items.Add(Red("GalTit".ToString), If(IsDBNull(Red("GalImg".ToString)), -1, Iter - 1))
+                LView1.Items.Add(GalDR("GalTit".ToString), If(IsDBNull(GalDR("GalImg".ToString)), -1, Iter - 1))
             Loop
             ProConn.Close()
             ' With no rows, the form closes whether or not the user opens Form6 to add records.
@@ -98,12 +98,12 @@ Public Class Gallery
             ProComm.CommandText = "SELECT * FROM DDGallery WHERE GalTit=?"
             ProComm.Parameters.AddWithValue("GalTit", LView1.FocusedItem.Text)
             ProComm.Connection = ProConn
-            Dim Red As OleDb.OleDbDataReader = ProComm.ExecuteReader
+            Dim GalDR As OleDb.OleDbDataReader = ProComm.ExecuteReader
             ' ProComm is shared, so the parameter is removed to keep it out of the next command.
             ProComm.Parameters.Clear()
-            Do While Red.Read
-                If IsDBNull(Red("GalImg".ToString)) = False Then
-                    PhotoByte = CType(Red("GalImg".ToString), Byte())
+            Do While GalDR.Read
+                If IsDBNull(GalDR("GalImg".ToString)) = False Then
+                    PhotoByte = CType(GalDR("GalImg".ToString), Byte())
                     FRMbmp = Image.FromStream(New IO.MemoryStream(PhotoByte))
                 Else
                     ' A title without a picture has nothing to show.

@@ -58,7 +58,7 @@ Public Class Search
         Form1.Text1.Select()
 
         Dim TP As String
-        Dim msr, SrchRdr As OleDb.OleDbDataReader
+        Dim PageRdr, SrchRdr As OleDb.OleDbDataReader
 
         If NewSrch = True Then
 
@@ -195,13 +195,13 @@ Public Class Search
         ProComm.Parameters.AddWithValue("@proflist", Trim(CSrch.Text))
         ProComm.Parameters.AddWithValue("@pageno", Trim(PSrch.Text))
         ProComm.Connection = ProConn
-        msr = ProComm.ExecuteReader
+        PageRdr = ProComm.ExecuteReader
         ProComm.Parameters.Clear()
 
-        While msr.Read
-            Form1.Label6.Text = Trim(msr("lastupd".ToString))
-            Form1.Text1.Rtf = Trim(msr("profpage".ToString))
-            Form1.Label8.Text = Trim(msr("proflist".ToString))
+        While PageRdr.Read
+            Form1.Label6.Text = Trim(PageRdr("lastupd".ToString))
+            Form1.Text1.Rtf = Trim(PageRdr("profpage".ToString))
+            Form1.Label8.Text = Trim(PageRdr("proflist".ToString))
             CurrPage = PSrch.Text
             Form1.Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
             Form1.EnableNexPre()

@@ -20,12 +20,12 @@ Namespace My
         End Sub
 
         Public Function FillActiveProcessList(ByVal hWnd As Integer, ByVal lParam As Integer) As Boolean
-            Dim PSL As New StringBuilder(255)
+            Dim WindowText As New StringBuilder(255)
 
-            GetWindowText(hWnd, PSL, 255)
-            ProcessList.Items.Add(PSL.ToString) 'Add process to the list.
+            GetWindowText(hWnd, WindowText, 255)
+            ProcessList.Items.Add(WindowText.ToString) 'Add process to the list.
             ' InStr gives 0 when the text is absent, so any nonzero position counts as a match.
-            If InStr(PSL.ToString, "Register Digital Diary") Or InStr(PSL.ToString, "DorviZo Digital Diary") Then
+            If InStr(WindowText.ToString, "Register Digital Diary") Or InStr(WindowText.ToString, "DorviZo Digital Diary") Then
 
                 RMOpened = True
             Else

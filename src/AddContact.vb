@@ -324,9 +324,9 @@ Public Class AddContact
 
             ' Only the first matching row is used.
             Do While ProDR.Read
-                ConNameTxt.Text = ProDR("ConName".ToString)
-                Date1.Text = ProDR("ConBirth".ToString)
-                ConOtherTxt.Text = NullHelp(ProDR("ConRelation".ToString))
+                ConNameTxt.Text = ProDR("ConName")
+                Date1.Text = ProDR("ConBirth")
+                ConOtherTxt.Text = NullHelp(ProDR("ConRelation"))
                 ' For an unlisted relation, Combo2 is already "Other" from above. Selecting it
                 ' again raises no SelectedIndexChanged, so the custom text in ConOtherTxt
                 ' survives.
@@ -335,15 +335,15 @@ Public Class AddContact
                 Else
                     Combo2.SelectedItem = "Other"
                 End If
-                GRPToItem(NullHelp(ProDR("ConTele".ToString)), GRPTele)
-                GRPToItem(NullHelp(ProDR("ConCell".ToString)), GRPCell)
-                GRPToItem(NullHelp(ProDR("ConEmail".ToString)), GRPEmail)
-                GRPToItem(NullHelp(ProDR("ConOther".ToString)), GRPOther)
-                If IsDBNull(ProDR("ConPhoto".ToString)) Then
+                GRPToItem(NullHelp(ProDR("ConTele")), GRPTele)
+                GRPToItem(NullHelp(ProDR("ConCell")), GRPCell)
+                GRPToItem(NullHelp(ProDR("ConEmail")), GRPEmail)
+                GRPToItem(NullHelp(ProDR("ConOther")), GRPOther)
+                If IsDBNull(ProDR("ConPhoto")) Then
                     Photo1.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
                     PhotoByte = Nothing
                 Else
-                    PhotoByte = CType(ProDR("ConPhoto".ToString), Byte())
+                    PhotoByte = CType(ProDR("ConPhoto"), Byte())
                     Photo1.BackgroundImage = Image.FromStream(New MemoryStream(PhotoByte))
                 End If
                 Application.DoEvents()

@@ -55,13 +55,13 @@ Public Class Contacts
             Text1.Rtf = "{\rtf1\fbidis\ansi\ansicpg1256\deff0\deflang3073{\fonttbl{\f0\fnil\fcharset0 Tahoma;}}{\colortbl ;\red255\green0\blue0;}\viewkind4\uc1\pard\ltrpar\cf1\b\f0\fs17 Birth:\cf0\par" & RTBBirth.Rtf & "\par\cf1 Relation:\cf0\par" & RTBRelation.Rtf & "\par\cf1 Telephone:\cf0\par" & RTBTele.Rtf & "\cf1 Cell phone:\cf0\par" & RTBCell.Rtf & "\cf1 E-Mails:\cf0\par" & RTBEMails.Rtf & "\cf1 Other info:\cf0\par" & "\pard\ltrpar" & RTBOthers.Rtf & "\b0\fs17}"
             RTBBirth.Dispose() : RTBCell.Dispose() : RTBTele.Dispose() : RTBEMails.Dispose() : RTBOthers.Dispose() : RTBRelation.Dispose()
 
-            If IsDBNull(dr("ConPhoto".ToString)) Then
+            If IsDBNull(dr("ConPhoto")) Then
                 ConPhoto.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
                 ' PhotoByte holds the shown contact's photo. Edit leaves it as set here, while Add
                 ' clears it.
                 PhotoByte = Nothing
             Else
-                PhotoByte = dr("ConPhoto".ToString)
+                PhotoByte = dr("ConPhoto")
                 Dim PhotoStream As New IO.MemoryStream(PhotoByte)
                 ' The stream is left open because an Image built by FromStream needs its stream
                 ' for as long as the image is used.

@@ -76,11 +76,11 @@ Partial Friend Class Form1
         ProConn.Close()
         ProComm.Parameters.Clear()
         While ProDR.Read()
-            Label6.Text = Trim(ProDR("lastupd".ToString))
-            If Trim(ProDR("profpage".ToString)) = "" Then
+            Label6.Text = Trim(ProDR("lastupd"))
+            If Trim(ProDR("profpage")) = "" Then
                 Text1.Clear()
             Else
-                Text1.Rtf = Trim(ProDR("profpage".ToString))
+                Text1.Rtf = Trim(ProDR("profpage"))
             End If
         End While
         Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs

@@ -31,10 +31,10 @@ Friend Class Form6
         Dim sdsData As OleDbDataReader = AccComm.ExecuteReader
         AccComm.Parameters.Clear()
         Do While (sdsData.Read())
-            If IsDBNull(sdsData("DDphoto".ToString)) Then
+            If IsDBNull(sdsData("DDphoto")) Then
                 AccPhoto.BackgroundImage = DDImgLst.LoadImg("AccPhoto.jpg")
             Else
-                PhotoByte = sdsData("DDphoto".ToString)
+                PhotoByte = sdsData("DDphoto")
                 AccPhoto.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(PhotoByte))
             End If
             Exit Do
@@ -86,8 +86,8 @@ Friend Class Form6
                     RefComm.CommandText = "SELECT OProgVer FROM DDOption"
                     RefData = RefComm.ExecuteReader
                     Do While (RefData.Read())
-                        If RefData("OProgVer".ToString) <> DDVer Then
-                            MsgBox("The account you are trying to restore is created by Digital Diary " & RefData("OProgVer".ToString) & Chr(13) & "Your current account is created by Digital Diary " & DDVer & Chr(13) & Chr(13) & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Version mismatch")
+                        If RefData("OProgVer") <> DDVer Then
+                            MsgBox("The account you are trying to restore is created by Digital Diary " & RefData("OProgVer") & Chr(13) & "Your current account is created by Digital Diary " & DDVer & Chr(13) & Chr(13) & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Version mismatch")
                             RefConn.Close()
                             ProConn.Close()
                             Return
@@ -101,7 +101,7 @@ Friend Class Form6
                     RefComm.CommandText = "SELECT profpage FROM DDPro"
                     RefData = RefComm.ExecuteReader
                     Do While (RefData.Read())
-                        If RefData("profpage".ToString) <> sdsData("profpage".ToString) Then
+                        If RefData("profpage") <> sdsData("profpage") Then
                             MsgBox("Your current account password mismatch with the backup account password." & Chr(13) & Chr(13) & "May be you have changed the password of the current account, you have to remember the old password of the backup (old) account to restore your data." & Chr(13) & "If you remembered your old password, change your current password to the old one from Options and try to restore your backup account again." & Chr(13) & "You can set back your password after restoring your backup.", MsgBoxStyle.Critical, "Error")
                             RefConn.Close()
                             ProConn.Close()
@@ -739,8 +739,8 @@ Friend Class Form6
         'Loop for reading data
         Do While (sdsData.Read())
             'Read record
-            If Not IsDBNull(sdsData("GalImg".ToString)) Then
-                PhotoByte = sdsData("GalImg".ToString)
+            If Not IsDBNull(sdsData("GalImg")) Then
+                PhotoByte = sdsData("GalImg")
                 GalleryPic.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(PhotoByte))
             Else
                 'A record without a picture shows and keeps none

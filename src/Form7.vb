@@ -616,9 +616,9 @@ Friend Class Form7
                 ProCmd_Import = New OleDb.OleDbCommand
                 ProCmd_Import.CommandText = "Insert Into DDPro (lastupd,profpage,proflist,pageno) Values (?, ?, ?, ?)"
                 ProCmd_Import.Parameters.AddWithValue("@lastupd", Form1.Label6.Text)
-                ProCmd_Import.Parameters.AddWithValue("@profpage", Reader.Item("profpage".ToString))
+                ProCmd_Import.Parameters.AddWithValue("@profpage", Reader.Item("profpage"))
                 ProCmd_Import.Parameters.AddWithValue("@proflist", Text1.Text)
-                ProCmd_Import.Parameters.AddWithValue("@pageno", Reader.Item("pageno".ToString))
+                ProCmd_Import.Parameters.AddWithValue("@pageno", Reader.Item("pageno"))
                 ' A separate connection per insert is needed because ProConn is still busy with
                 ' the open reader.
                 ProCmd_Import.Connection = New OleDb.OleDbConnection(ProConn.ConnectionString)

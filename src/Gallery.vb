@@ -58,15 +58,15 @@ Public Class Gallery
             ' Iter - 1; a row without a picture gets none (-1).
             Dim Iter As Integer = 0
             Do While GalDR.Read
-                If IsDBNull(GalDR("GalImg".ToString)) = False Then
-                    PhotoByte = CType(GalDR("GalImg".ToString), Byte())
+                If IsDBNull(GalDR("GalImg")) = False Then
+                    PhotoByte = CType(GalDR("GalImg"), Byte())
                     ' ImgLst1 scales every picture to 128x128 for the thumbnails.
                     ImgLst1.Images.Add(Image.FromStream(New IO.MemoryStream(PhotoByte)), Color.Transparent)
                     Iter += 1
                 End If
 
                 Application.DoEvents()
-                LView1.Items.Add(GalDR("GalTit".ToString), If(IsDBNull(GalDR("GalImg".ToString)), -1, Iter - 1))
+                LView1.Items.Add(GalDR("GalTit"), If(IsDBNull(GalDR("GalImg")), -1, Iter - 1))
             Loop
             ProConn.Close()
             ' With no rows, the form closes whether or not the user opens Form6 to add records.
@@ -102,8 +102,8 @@ Public Class Gallery
             ' ProComm is shared, so the parameter is removed to keep it out of the next command.
             ProComm.Parameters.Clear()
             Do While GalDR.Read
-                If IsDBNull(GalDR("GalImg".ToString)) = False Then
-                    PhotoByte = CType(GalDR("GalImg".ToString), Byte())
+                If IsDBNull(GalDR("GalImg")) = False Then
+                    PhotoByte = CType(GalDR("GalImg"), Byte())
                     FRMbmp = Image.FromStream(New IO.MemoryStream(PhotoByte))
                 Else
                     ' A title without a picture has nothing to show.

@@ -44,7 +44,7 @@ Public Class Help
     "<td width=" & """" & "83%" & """" & " valign=" & """" & "middle" & """" & " background=" & """" & "HelpBG.jpg" & """" & "><div align=" & """" & "left" & """" & "><span class=" & """" & "style3" & """" & ">" & List1.SelectedItem & "</span><br />" & "</div></td>" & _
     "<td width=" & """" & "1%" & """" & " valign=" & """" & "middle" & """" & " background=" & """" & "HelpBG.jpg" & """" & ">&nbsp;</td></tr>" & _
 "<tr><td colspan=" & """" & "3" & """" & "><table width=" & """" & "100%" & """" & " height=" & """" & "100%" & """" & " border=" & """" & "0" & """" & " cellspacing=" & """" & "5" & """" & "><tr>" & _
-"<td>" & HlpDR("HlpPage".ToString) & "</td></tr></table></td></tr></table></body></html>"
+"<td>" & HlpDR("HlpPage") & "</td></tr></table></td></tr></table></body></html>"
                     ' Saving as plain text writes the HTML unchanged, and every topic overwrites
                     ' the same Temp.htm.
                     Text1.SaveFile(DPath + "\Data\Help\Temp.htm", RichTextBoxStreamType.PlainText)

@@ -28,9 +28,9 @@ Public Class Index
             ' Only the first matching row is shown, and the form closes only when a row was found;
             ' otherwise it stays open.
             While ProDR.Read()
-                .Label6.Text = Trim(ProDR("lastupd".ToString))
-                .Text1.Rtf = Trim(ProDR("profpage".ToString))
-                .Label8.Text = Trim(ProDR("proflist".ToString))
+                .Label6.Text = Trim(ProDR("lastupd"))
+                .Text1.Rtf = Trim(ProDR("profpage"))
+                .Label8.Text = Trim(ProDR("proflist"))
                 .Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
                 Form1.EnableNexPre()
                 Me.Close()
@@ -63,7 +63,7 @@ Public Class Index
         Try
             Dim ProDR As OleDbDataReader = ProComm.ExecuteReader
             While ProDR.Read()
-                Me.List2.Items.Add("Page " & ProDR("pageno".ToString))
+                Me.List2.Items.Add("Page " & ProDR("pageno"))
             End While
         Finally
             ProConn.Close()

@@ -36,7 +36,7 @@ Public Class Reminder
         ' RemComm is shared, so its parameters are cleared here and again before each reuse.
         RemComm.Parameters.Clear()
         Do While ObjReader.Read()
-            Me.List1.Items.Add(ObjReader("RemSubject".ToString()))
+            Me.List1.Items.Add(ObjReader("RemSubject"))
         Loop
         AccConn.Close()
         ' Save and Delete both act on the selected item, so they stay disabled while the list is
@@ -193,13 +193,13 @@ Public Class Reminder
         Dim ObjReader As OleDbDataReader = RemComm.ExecuteReader()
         RemComm.Parameters.Clear()
         Do While ObjReader.Read()
-            Me.Subj.Text = ObjReader("RemSubject".ToString())
-            Me.Descript.Text = ObjReader("RemInfo".ToString())
+            Me.Subj.Text = ObjReader("RemSubject")
+            Me.Descript.Text = ObjReader("RemInfo")
             ' Setting Date1.Value raises ValueChanged when the date differs, which copies the
             ' stored date into RemY, RemM and RemD. A later save without touching the picker keeps
             ' the stored date.
-            Me.Date1.Value = New Date(ObjReader("RemY".ToString()), ObjReader("RemM".ToString()), ObjReader("RemD".ToString()))
-            If ObjReader("RemSecure".ToString()) = "1" Then
+            Me.Date1.Value = New Date(ObjReader("RemY"), ObjReader("RemM"), ObjReader("RemD"))
+            If ObjReader("RemSecure") = "1" Then
                 Me.Check1.Checked = True
             Else
                 Me.Check1.Checked = False

@@ -86,9 +86,9 @@ Public Class Search
             While SrchRdr.Read
 
                 ' Rows whose page number is "-" are never listed as results.
-                If Trim(SrchRdr("pageno".ToString)) = "-" Then Continue While
+                If Trim(SrchRdr("pageno")) = "-" Then Continue While
 
-                TRTF.Rtf = Trim(SrchRdr("profpage".ToString))
+                TRTF.Rtf = Trim(SrchRdr("profpage"))
                 ' Padding with spaces lets the whole-word patterns match at the very start or end
                 ' of a page. For example, "cat" becomes " cat ", which contains " cat ".
                 TRTF.Text = " " & TRTF.Text & " "
@@ -107,9 +107,9 @@ Public Class Search
 
                     End If
 
-                    CSrch.Items.Add(Trim(SrchRdr("proflist".ToString)))
+                    CSrch.Items.Add(Trim(SrchRdr("proflist")))
 
-                    PSrch.Items.Add(Trim(SrchRdr("pageno".ToString)))
+                    PSrch.Items.Add(Trim(SrchRdr("pageno")))
 
                 ElseIf CheckBox1.Checked = True And CheckBox2.Checked = False Then
 
@@ -123,9 +123,9 @@ Public Class Search
 
                     End If
 
-                    CSrch.Items.Add(Trim(SrchRdr("proflist".ToString)))
+                    CSrch.Items.Add(Trim(SrchRdr("proflist")))
 
-                    PSrch.Items.Add(Trim(SrchRdr("pageno".ToString)))
+                    PSrch.Items.Add(Trim(SrchRdr("pageno")))
 
                 ElseIf CheckBox1.Checked = False And CheckBox2.Checked = True Then
 
@@ -139,9 +139,9 @@ Public Class Search
 
                     End If
 
-                    CSrch.Items.Add(Trim(SrchRdr("proflist".ToString)))
+                    CSrch.Items.Add(Trim(SrchRdr("proflist")))
 
-                    PSrch.Items.Add(Trim(SrchRdr("pageno".ToString)))
+                    PSrch.Items.Add(Trim(SrchRdr("pageno")))
 
                 ElseIf CheckBox1.Checked = False And CheckBox2.Checked = False Then
 
@@ -155,9 +155,9 @@ Public Class Search
 
                     End If
 
-                    CSrch.Items.Add(Trim(SrchRdr("proflist".ToString)))
+                    CSrch.Items.Add(Trim(SrchRdr("proflist")))
 
-                    PSrch.Items.Add(Trim(SrchRdr("pageno".ToString)))
+                    PSrch.Items.Add(Trim(SrchRdr("pageno")))
 
                 End If
 
@@ -199,9 +199,9 @@ Public Class Search
         ProComm.Parameters.Clear()
 
         While PageRdr.Read
-            Form1.Label6.Text = Trim(PageRdr("lastupd".ToString))
-            Form1.Text1.Rtf = Trim(PageRdr("profpage".ToString))
-            Form1.Label8.Text = Trim(PageRdr("proflist".ToString))
+            Form1.Label6.Text = Trim(PageRdr("lastupd"))
+            Form1.Text1.Rtf = Trim(PageRdr("profpage"))
+            Form1.Label8.Text = Trim(PageRdr("proflist"))
             CurrPage = PSrch.Text
             Form1.Label2.Text = "Page: " & CurrPage & " of " & MaxCntntPgs
             Form1.EnableNexPre()

@@ -128,11 +128,10 @@ Public Class Contacts
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         List1.Items.Clear()
         Dim dr As OleDb.OleDbDataReader
-        Dim SrchSubj As String = CStr(SrchBy.SelectedItem)
         Dim SrchField As String
 
 
-        Select Case SrchSubj
+        Select Case CStr(SrchBy.SelectedItem)
             Case "Name"
                 SrchField = "ConName"
 

@@ -35,9 +35,8 @@ Partial Public Class DorviZoColorPicker
     Public Sub ReloadColors()
         Me.Items.Clear()
         For i As Integer = 1 To 167
-            Dim ColorElement As String = Color.FromKnownColor(i).Name
             ' Only the colour name is stored, as a string.
-            Me.Items.Add(ColorElement)
+            Me.Items.Add(Color.FromKnownColor(i).Name)
         Next i
 
     End Sub

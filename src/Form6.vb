@@ -361,8 +361,6 @@ Friend Class Form6
     End Sub
 
     Sub OptView()
-        'Get the current object of the main window (Form1)
-        Dim ObjectForm As Form1 = Form1
         Dim sdsData As OleDbDataReader
         'Open the program file
         ProConn.Open()
@@ -373,22 +371,22 @@ Friend Class Form6
         Do While (sdsData.Read())
             'Change controls depending on the database value
             If CInt(sdsData("OStyles")) = 0 Then
-                ObjectForm.ConList.StylesEnabled = False
-                ObjectForm.ConList.BackColor = System.Drawing.Color.FromName(sdsData("OBakClr"))
-                ObjectForm.ConList.BorderColor = System.Drawing.Color.FromName(sdsData("OBorClr"))
-                ObjectForm.ConList.SelectedBackColor = System.Drawing.Color.FromName(sdsData("OSelBakClr"))
-                ObjectForm.ConList.SelectedBorderColor = System.Drawing.Color.FromName(sdsData("OSelBorClr"))
+                Form1.ConList.StylesEnabled = False
+                Form1.ConList.BackColor = System.Drawing.Color.FromName(sdsData("OBakClr"))
+                Form1.ConList.BorderColor = System.Drawing.Color.FromName(sdsData("OBorClr"))
+                Form1.ConList.SelectedBackColor = System.Drawing.Color.FromName(sdsData("OSelBakClr"))
+                Form1.ConList.SelectedBorderColor = System.Drawing.Color.FromName(sdsData("OSelBorClr"))
             Else
-                ObjectForm.ConList.StylesEnabled = True
+                Form1.ConList.StylesEnabled = True
             End If
-            ObjectForm.ConList.ForeColor = System.Drawing.Color.FromName(sdsData("OFntClr"))
-            ObjectForm.ConList.SelectedTextColor = System.Drawing.Color.FromName(sdsData("OSelFntClr"))
-            ObjectForm.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")))
-            ObjectForm.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")))
-            If CInt(sdsData("OConBld")) = 1 Then ObjectForm.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")), ObjectForm.ConList.TextFont.Style Or System.Drawing.FontStyle.Bold)
-            If CInt(sdsData("OConIta")) = 1 Then ObjectForm.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")), ObjectForm.ConList.TextFont.Style Or System.Drawing.FontStyle.Italic)
-            If CInt(sdsData("ODescBld")) = 1 Then ObjectForm.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")), ObjectForm.ConList.DescriptionFont.Style Or System.Drawing.FontStyle.Bold)
-            If CInt(sdsData("ODescIta")) = 1 Then ObjectForm.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")), ObjectForm.ConList.DescriptionFont.Style Or System.Drawing.FontStyle.Italic)
+            Form1.ConList.ForeColor = System.Drawing.Color.FromName(sdsData("OFntClr"))
+            Form1.ConList.SelectedTextColor = System.Drawing.Color.FromName(sdsData("OSelFntClr"))
+            Form1.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")))
+            Form1.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")))
+            If CInt(sdsData("OConBld")) = 1 Then Form1.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")), Form1.ConList.TextFont.Style Or System.Drawing.FontStyle.Bold)
+            If CInt(sdsData("OConIta")) = 1 Then Form1.ConList.TextFont = New System.Drawing.Font(CStr(sdsData("OConFnt")), CInt(sdsData("OConSize")), Form1.ConList.TextFont.Style Or System.Drawing.FontStyle.Italic)
+            If CInt(sdsData("ODescBld")) = 1 Then Form1.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")), Form1.ConList.DescriptionFont.Style Or System.Drawing.FontStyle.Bold)
+            If CInt(sdsData("ODescIta")) = 1 Then Form1.ConList.DescriptionFont = New System.Drawing.Font(CStr(sdsData("ODescFnt")), CInt(sdsData("ODescSize")), Form1.ConList.DescriptionFont.Style Or System.Drawing.FontStyle.Italic)
             HyperAutoInsert = CInt(sdsData("OHyperAutoInsert"))
             If Trim(sdsData("OAutoSave")) = "False" Then
                 AutoSave = "False"
@@ -397,23 +395,23 @@ Friend Class Form6
             End If
             Dim Sta As String = sdsData("OFormSizeH").ToString
             If Sta = "Minimized" Then
-                ObjectForm.WindowState = FormWindowState.Minimized
+                Form1.WindowState = FormWindowState.Minimized
             ElseIf Sta = "Maximized" Then
-                ObjectForm.WindowState = FormWindowState.Maximized
+                Form1.WindowState = FormWindowState.Maximized
             Else
-                ObjectForm.Size = New System.Drawing.Size(CInt(sdsData("OFormSizeW")), CInt(sdsData("OFormSizeH")))
+                Form1.Size = New System.Drawing.Size(CInt(sdsData("OFormSizeW")), CInt(sdsData("OFormSizeH")))
                 Select Case sdsData("OFormLocX")
                 Case "Center Screen"
-                    ObjectForm.StartPosition = FormStartPosition.CenterScreen
+                    Form1.StartPosition = FormStartPosition.CenterScreen
                 Case "Windows Default Location"
-                    ObjectForm.StartPosition = FormStartPosition.WindowsDefaultLocation
+                    Form1.StartPosition = FormStartPosition.WindowsDefaultLocation
                 Case "Windows Default Bounds"
-                    ObjectForm.StartPosition = FormStartPosition.WindowsDefaultBounds
+                    Form1.StartPosition = FormStartPosition.WindowsDefaultBounds
                 Case "Center Parent"
-                    ObjectForm.StartPosition = FormStartPosition.CenterParent
+                    Form1.StartPosition = FormStartPosition.CenterParent
                 Case Else
-                    ObjectForm.StartPosition = FormStartPosition.Manual
-                    ObjectForm.Location = New System.Drawing.Point(CInt(sdsData("OFormLocX")), CInt(sdsData("OFormLocY")))
+                    Form1.StartPosition = FormStartPosition.Manual
+                    Form1.Location = New System.Drawing.Point(CInt(sdsData("OFormLocX")), CInt(sdsData("OFormLocY")))
                 End Select
             End If
             DDVer = CStr(sdsData("OProgVer"))
@@ -421,7 +419,6 @@ Friend Class Form6
         Loop
         'Close the database
         ProConn.Close()
-        ObjectForm = Nothing
     End Sub
     Sub GetOpt()
         'Open the program file

@@ -127,8 +127,7 @@ Friend Class Form7
                         Dim oBMP As Bitmap = Bitmap.FromHbitmap(hBmp)
                         DestroyIcon(hBmp)
                         DestroyIcon(hNewIcon(0))
-                        Dim oBMP2 As Bitmap = FixAlphaBitmap(oBMP)
-                        Return oBMP2
+                        Return FixAlphaBitmap(oBMP)
                     End If
                 End If
             End If
@@ -160,8 +159,7 @@ Friend Class Form7
                         Dim oBMP As Bitmap = Bitmap.FromHbitmap(hBmp)
                         DestroyIcon(hBmp)
                         DestroyIcon(hNewIcon(0))
-                        Dim oBMP2 As Bitmap = FixAlphaBitmap(oBMP)
-                        Return oBMP2
+                        Return FixAlphaBitmap(oBMP)
                     End If
                 End If
             End If
@@ -221,15 +219,11 @@ Friend Class Form7
         ' image list is assigned.
         Dim intUbound As Integer = UBound(FileTypes)
         Dim i As Long
-        Dim lngIndex As Integer
-        Dim strFileName As String
         If intUbound = Nothing Then
             Exit Sub
         Else
             For i = 1 To intUbound
-                lngIndex = CInt(i)
-                strFileName = FileTypes(lngIndex).Filename
-                imlS.Images.Add(GetIcon(strFileName, ISize))
+                imlS.Images.Add(GetIcon(FileTypes(i).Filename, ISize))
                 ' Images are added in FileTypes order, so entry i maps to image i - 1. For
                 ' example, FileTypes(1) maps to image 0.
                 FileTypes(i).ImageIndex = i - 1
@@ -257,16 +251,12 @@ Friend Class Form7
         GetUniqueFileTypes(lvwFiles, lstUniqueTypes)
         Dim intUbound As Integer = UBound(FileTypes)
         Dim i As Long
-        Dim lngIndex As Integer
-        Dim strFileName As String
         If intUbound = Nothing Then
             Exit Sub
         Else
             For i = 1 To intUbound
-                lngIndex = CInt(i)
-                strFileName = FileTypes(lngIndex).Filename
-                imlS.Images.Add(GetIcon(strFileName, IconSize.Small))
-                imlL.Images.Add(GetIcon(strFileName, IconSize.Large))
+                imlS.Images.Add(GetIcon(FileTypes(i).Filename, IconSize.Small))
+                imlL.Images.Add(GetIcon(FileTypes(i).Filename, IconSize.Large))
                 FileTypes(i).ImageIndex = i - 1
             Next i
             ShowAllIcons(lvwFiles, imlS, imlL)
@@ -288,16 +278,12 @@ Friend Class Form7
         GetUniqueFileTypes(lvwFiles, lstUniqueTypes)
         Dim intUbound As Integer = UBound(FileTypes)
         Dim i As Long
-        Dim lngIndex As Integer
-        Dim strFileName As String
         If intUbound = Nothing Then
             Exit Sub
         Else
             For i = 1 To intUbound
-                lngIndex = CInt(i)
-                strFileName = FileTypes(lngIndex).Filename
-                imlS.Images.Add(GetIcon(strFileName, IconSize.Small))
-                imlL.Images.Add(GetIcon(strFileName, IconSize.Large))
+                imlS.Images.Add(GetIcon(FileTypes(i).Filename, IconSize.Small))
+                imlL.Images.Add(GetIcon(FileTypes(i).Filename, IconSize.Large))
                 FileTypes(i).ImageIndex = i - 1
             Next i
             ShowAllIcons(lvwFiles, imlS, imlL)
@@ -691,8 +677,7 @@ newest:
     ''' Enter in the name box submits the dialog, the same as OK.
     ''' </summary>
     Private Sub Text1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
-        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = System.Windows.Forms.Keys.Return Then
+        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Return Then
             Command1_Click(Command1, New System.EventArgs())
         End If
     End Sub

@@ -57,7 +57,6 @@ Public Class Search
         Form1.Text1.SelectionBackColor = Color.White
         Form1.Text1.Select()
 
-        Dim TP As String
         Dim PageRdr, SrchRdr As OleDb.OleDbDataReader
 
         If NewSrch = True Then
@@ -209,11 +208,9 @@ Public Class Search
             Exit While
         End While
 
-        ' TP is the one-based result shown now, read before the selection advances. For example,
+        ' The result shown now counts from one, read before the selection advances. For example,
         ' index 2 of 5 shows "Found result 3 of 5".
-        TP = CSrch.SelectedIndex + 1
-
-        Rslt.Text = "Found result " & TP & " of " & CSrch.Items.Count
+        Rslt.Text = "Found result " & (CSrch.SelectedIndex + 1) & " of " & CSrch.Items.Count
 
         ' After the last result, the selection wraps to the first, so the next click shows result
         ' 1 again without a new search.
@@ -306,10 +303,7 @@ Public Class Search
 
     Private Sub Srch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Srch.KeyPress
 
-        Dim KeyAscii As Short = Asc(e.KeyChar)
-
-        ' 13 is the Enter key.
-        If KeyAscii = 13 And Button1.Enabled Then
+        If Asc(e.KeyChar) = Keys.Return And Button1.Enabled Then
             Button1_Click(Button1, New System.EventArgs)
         End If
 

@@ -114,7 +114,7 @@ Public Class Contacts
 
         If List1.Items.Count = 0 Then
             ConPhoto.BackgroundImage = DDImgLst.LoadImg("ContactPhoto.jpg")
-            If MsgBox("No contacts records found in your account." & Chr(13) & "Do you want to start adding contacts?", MsgBoxStyle.YesNo, "No records found") = MsgBoxResult.Yes Then
+            If MsgBox("No contacts records found in your account." & vbCr & "Do you want to start adding contacts?", MsgBoxStyle.YesNo, "No records found") = MsgBoxResult.Yes Then
                 Button7_Click(sender, e)
             End If
         Else
@@ -183,7 +183,7 @@ Public Class Contacts
     End Sub
 
     Private Sub SrchFor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SrchFor.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Button1_Click(sender, New System.EventArgs())
         End If
     End Sub

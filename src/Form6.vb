@@ -87,7 +87,7 @@ Friend Class Form6
                     RefData = RefComm.ExecuteReader
                     Do While (RefData.Read())
                         If RefData("OProgVer") <> DDVer Then
-                            MsgBox("The account you are trying to restore is created by Digital Diary " & RefData("OProgVer") & Chr(13) & "Your current account is created by Digital Diary " & DDVer & Chr(13) & Chr(13) & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Version mismatch")
+                            MsgBox("The account you are trying to restore is created by Digital Diary " & RefData("OProgVer") & vbCr & "Your current account is created by Digital Diary " & DDVer & vbCr & vbCr & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Version mismatch")
                             RefConn.Close()
                             ProConn.Close()
                             Return
@@ -102,7 +102,7 @@ Friend Class Form6
                     RefData = RefComm.ExecuteReader
                     Do While (RefData.Read())
                         If RefData("profpage") <> sdsData("profpage") Then
-                            MsgBox("Your current account password mismatch with the backup account password." & Chr(13) & Chr(13) & "May be you have changed the password of the current account, you have to remember the old password of the backup (old) account to restore your data." & Chr(13) & "If you remembered your old password, change your current password to the old one from Options and try to restore your backup account again." & Chr(13) & "You can set back your password after restoring your backup.", MsgBoxStyle.Critical, "Error")
+                            MsgBox("Your current account password mismatch with the backup account password." & vbCr & vbCr & "May be you have changed the password of the current account, you have to remember the old password of the backup (old) account to restore your data." & vbCr & "If you remembered your old password, change your current password to the old one from Options and try to restore your backup account again." & vbCr & "You can set back your password after restoring your backup.", MsgBoxStyle.Critical, "Error")
                             RefConn.Close()
                             ProConn.Close()
                             Return
@@ -111,7 +111,7 @@ Friend Class Form6
                     Loop
                     RefConn.Close()
                 Catch
-                    MsgBox("An error occured while restoring your account for the following reasons: " & Chr(13) & "- The account you are trying to restore is created by a very old version of Digital Diary." & Chr(13) & "- The file you selected is not a Digital Diary Account." & Chr(13) & Chr(13) & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Error")
+                    MsgBox("An error occured while restoring your account for the following reasons: " & vbCr & "- The account you are trying to restore is created by a very old version of Digital Diary." & vbCr & "- The file you selected is not a Digital Diary Account." & vbCr & vbCr & "It's recommended to use Digital Diary Upgrader instead of restoring your old account to avoid any loss in data or unexpected errors.", MsgBoxStyle.Critical, "Error")
                     RefConn.Close()
                     ProConn.Close()
                     Return
@@ -159,47 +159,47 @@ Friend Class Form6
 
     Private Sub Check1_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Check1.CheckStateChanged
         'Activate or deactivate the choices
-        If Check1.CheckState = 1 Then
+        If Check1.CheckState = CheckState.Checked Then
             Text1.Enabled = True
-            Text1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
-            If Check3.CheckState = 1 Then Check3.CheckState = 0
+            Text1.BackColor = Color.White
+            If Check3.CheckState = CheckState.Checked Then Check3.CheckState = CheckState.Unchecked
         Else
             Text1.Enabled = False
             Text1.Text = ""
-            Text1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+            Text1.BackColor = Color.Silver
         End If
     End Sub
     Private Sub Check2_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Check2.CheckStateChanged
         'Activate or deactivate the choices
-        If Check2.CheckState = 1 Then
+        If Check2.CheckState = CheckState.Checked Then
             Text2.Enabled = True
-            Text2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+            Text2.BackColor = Color.White
             Text3.Enabled = True
-            Text3.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
-            If Check3.CheckState = 1 Then Check3.CheckState = 0
+            Text3.BackColor = Color.White
+            If Check3.CheckState = CheckState.Checked Then Check3.CheckState = CheckState.Unchecked
         Else
             Text2.Text = ""
             Text3.Text = ""
             Text2.Enabled = False
-            Text2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+            Text2.BackColor = Color.Silver
             Text3.Enabled = False
-            Text3.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+            Text3.BackColor = Color.Silver
         End If
     End Sub
     Private Sub Check3_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Check3.CheckStateChanged
         'Activate or deactivate the choices
-        If Check3.CheckState = 1 Then
-            If Check1.CheckState = 1 Then
-                Check1.CheckState = 0
+        If Check3.CheckState = CheckState.Checked Then
+            If Check1.CheckState = CheckState.Checked Then
+                Check1.CheckState = CheckState.Unchecked
                 Text1.Enabled = False
-                Text1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+                Text1.BackColor = Color.Silver
             End If
-            If Check2.CheckState = 1 Then
-                Check2.CheckState = 0
+            If Check2.CheckState = CheckState.Checked Then
+                Check2.CheckState = CheckState.Unchecked
                 Text2.Enabled = False
-                Text2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+                Text2.BackColor = Color.Silver
                 Text3.Enabled = False
-                Text3.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
+                Text3.BackColor = Color.Silver
             End If
         End If
     End Sub
@@ -212,16 +212,16 @@ Friend Class Form6
         Try
             Dim sdsData As OleDbDataReader
             'Check if the user didn't select any choice
-            If Check1.CheckState = 0 And Check2.CheckState = 0 And Check3.CheckState = 0 Then
+            If Check1.CheckState = CheckState.Unchecked And Check2.CheckState = CheckState.Unchecked And Check3.CheckState = CheckState.Unchecked Then
                 MsgBox("There is no choice selected.", MsgBoxStyle.Exclamation, "Error")
                 Exit Sub
                 'Check if the user want to rename account but didn't type the new name
-            ElseIf Check1.CheckState = 1 And Trim(Text1.Text) = "" Then
+            ElseIf Check1.CheckState = CheckState.Checked And Trim(Text1.Text) = "" Then
                 MsgBox("Type the new user name.", MsgBoxStyle.Exclamation, "Error")
                 Exit Sub
                 'Check if the user want to rename account but the user name already exist
             End If
-            If Check1.CheckState = 1 Then
+            If Check1.CheckState = CheckState.Checked Then
                 AccConn.Open()
                 AccComm.Parameters.Clear()
                 AccComm.CommandText = "SELECT DDuser FROM DDAcc WHERE DDuser=?"
@@ -241,7 +241,7 @@ Friend Class Form6
                 Text1.Text = RiskNewUser
             End If
             'Check if the user didn't type both new and confirm passwords
-            If Check2.CheckState = 1 And Trim(Text2.Text) = "" Or Check2.CheckState = 1 And Trim(Text3.Text) = "" Then
+            If Check2.CheckState = CheckState.Checked And Trim(Text2.Text) = "" Or Check2.CheckState = CheckState.Checked And Trim(Text3.Text) = "" Then
                 MsgBox("Type the new password.", MsgBoxStyle.Exclamation, "Error")
                 Exit Sub
                 'Check if the confirmation password didn't match the new password
@@ -259,7 +259,7 @@ Friend Class Form6
             ProComm.Connection.Close()
             Application.DoEvents()
             'IF rename account is enabled
-            If Check1.CheckState = 1 Then
+            If Check1.CheckState = CheckState.Checked Then
                 AccComm.Parameters.Clear()
                 AccComm.CommandText = "Update DDAcc Set DDuser=? WHERE DDuser=?"
                 AccComm.Parameters.AddWithValue("@NewUser", Text1.Text)
@@ -283,7 +283,7 @@ Friend Class Form6
                 HlpLblTxt(Color.Red, "Account renamed to " & UserRecog & ".")
             End If
             'If password is changed
-            If Check2.CheckState = 1 Then
+            If Check2.CheckState = CheckState.Checked Then
                 'Save new password to the account file and acc user file
                 AccComm.Parameters.Clear()
                 AccComm.CommandText = "Update DDAcc Set DDpass=? WHERE DDuser=?"
@@ -309,7 +309,7 @@ Friend Class Form6
                 HlpLblTxt(Color.Red, "Password changed.")
             End If
             'If account deletion is selected
-            If Check3.CheckState = 1 Then
+            If Check3.CheckState = CheckState.Checked Then
                 'Close the account file
                 AccConn.Close()
                 'Kill the data base file
@@ -787,9 +787,9 @@ Friend Class Form6
     Private Sub Form6_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         '**Set controls and forms**
         'In this form current choices in "Account options" group are unchecked
-        Check1.CheckState = 0
-        Check2.CheckState = 0
-        Check3.CheckState = 0
+        Check1.CheckState = CheckState.Unchecked
+        Check2.CheckState = CheckState.Unchecked
+        Check3.CheckState = CheckState.Unchecked
         'Get the contact photo in the form
         GetAccPhoto()
         'Get all saved options

@@ -136,8 +136,8 @@ Public Class Gallery
     End Sub
 
     Private Sub LView1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LView1.KeyPress
-        ' Character 13 is the Enter key, which opens the picture like the button does.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter opens the picture like the button does.
+        If Asc(e.KeyChar) = Keys.Return Then
             Button2_Click(sender, New System.EventArgs)
         End If
     End Sub

@@ -78,7 +78,7 @@ Public Class Reminder
             ' stay unique.
             Do While ObjReader.Read()
                 AccConn.Close()
-                MsgBox("There is already reminder has the same subject name." & Chr(13) & "Please choose another subject name.", MsgBoxStyle.Critical, "Error")
+                MsgBox("There is already reminder has the same subject name." & vbCr & "Please choose another subject name.", MsgBoxStyle.Critical, "Error")
                 Exit Sub
             Loop
             AccConn.Close()
@@ -144,7 +144,7 @@ Public Class Reminder
         ' A subject another reminder of this user has is refused, as when adding.
         Dim Taken As Integer = Me.List1.FindStringExact(Trim(Me.Subj.Text))
         If Taken <> -1 And Taken <> Me.List1.SelectedIndex Then
-            MsgBox("There is already reminder has the same subject name." & Chr(13) & "Please choose another subject name.", MsgBoxStyle.Critical, "Error")
+            MsgBox("There is already reminder has the same subject name." & vbCr & "Please choose another subject name.", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
         Dim Secure As String

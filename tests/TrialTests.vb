@@ -33,4 +33,16 @@ Public Class TrialTests
                    Assert.False(Window.CMD1.Enabled)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ASecondStartFindsTheFirstAtItsMainWindow()
+        Ui.Reset()
+        Ui.Run(Sub()
+                   Dim Shown As New Form With {.Text = New Form1().Text}
+                   Shown.Show()
+                   DigitalDiary.My.MyProject.Application.Search_Open_State()
+                   Shown.Close()
+                   Assert.True(CBool(GetType(DigitalDiary.My.MyApplication).GetField("RMOpened", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(DigitalDiary.My.MyProject.Application)))
+               End Sub)
+    End Sub
 End Class

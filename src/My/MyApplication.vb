@@ -25,7 +25,7 @@ Namespace My
             GetWindowText(hWnd, WindowText, 255)
             ProcessList.Items.Add(WindowText.ToString) 'Add process to the list.
             ' InStr gives 0 when the text is absent, so any nonzero position counts as a match.
-            If InStr(WindowText.ToString, "Register Digital Diary") Or InStr(WindowText.ToString, "DorviZo Digital Diary") Then
+            If InStr(WindowText.ToString, "Register Digital Diary") Or InStr(WindowText.ToString, "Northwind Digital Diary") Then
 
                 RMOpened = True
             Else

@@ -24,14 +24,14 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Prints to the printer. Mono's PostScript pages (libgdiplus) draw text taking a unit of 1/100 inch
     ''' for a point, so that a page overflows its paper, but lines in the page's unit: the page is drawn in
-    ''' points, scaled to 72/100.
+    ''' points, scaled to 72/100. Mono hands every page the same Graphics, so each page sets the scale anew.
     ''' </summary>
     Private Class PrinterController
         Inherits System.Drawing.Printing.StandardPrintController
 
         Public Overrides Function OnStartPage(ByVal Document As System.Drawing.Printing.PrintDocument, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Graphics
             OnStartPage = MyBase.OnStartPage(Document, e)
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then OnStartPage.PageUnit = GraphicsUnit.Point : OnStartPage.ScaleTransform(0.72F, 0.72F)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then OnStartPage.PageUnit = GraphicsUnit.Point : OnStartPage.ResetTransform() : OnStartPage.ScaleTransform(0.72F, 0.72F)
         End Function
     End Class
 

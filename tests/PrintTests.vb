@@ -51,7 +51,12 @@ Public Class PrintTests
                                          Assert.Contains("Line 60" & vbLf, Text)
                                          Assert.Contains("Line 80 end", Text)
                                          ' The bold word prints bold, in a font of its own, and nothing around it does.
-                                         Assert.Matches(">e ?n ?d</text>", Output("pdftohtml", "-xml -i -stdout """ & Pdf & """"))
+                                         Dim Xml As String = Output("pdftohtml", "-xml -i -stdout """ & Pdf & """")
+                                         Assert.Matches(">e ?n ?d</text>", Xml)
+                                         ' Page 2 prints at page 1's scale: its header stands where page 1's does, in the same size.
+                                         Dim Headers As String() = System.Text.RegularExpressions.Regex.Matches(Xml, "<text [^>]* height=""\d+"" (?=font=""\d+"">My diary<)").Cast(Of System.Text.RegularExpressions.Match).Select(Function(M) M.Value).ToArray()
+                                         Assert.Equal(2, Headers.Length)
+                                         Assert.Equal(Headers(0), Headers(1))
 
                                          ' The rule under the header, at 72 dots an inch: the longest dark row of page 1.
                                          Output("pdftoppm", "-r 72 -gray -singlefile -f 1 -l 1 """ & Pdf & """ """ & Pdf & """")

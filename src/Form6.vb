@@ -267,6 +267,9 @@ Friend Class Form6
                 AccComm.Connection = AccConn
                 AccComm.Connection.Open()
                 AccComm.ExecuteNonQuery()
+                'Rename the account's records in the remember me file, with the same names
+                AccComm.CommandText = "Update DDRem Set RemUser=? WHERE RemUser=?"
+                AccComm.ExecuteNonQuery()
                 AccComm.Parameters.Clear()
                 AccComm.Connection.Close()
                 'Rename the database

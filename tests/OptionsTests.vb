@@ -109,6 +109,12 @@ Public Class OptionsTests
                    UiSteps.Fresh()
                    Diary.NewFolder()
                    Dim Main As Form1 = AccountTests.LogIn("alice", "pw")
+                   Dim R As Reminder = DigitalDiary.My.MyProject.Forms.Reminder
+                   R.Show()
+                   R.Subj.Text = "Bins"
+                   R.Descript.Text = "at 7"
+                   Ui.Invoke(R, "Button6_Click")
+                   R.Close()
                    Dim O As Form6 = DigitalDiary.My.MyProject.Forms.Form6
                    O.Show()
                    O.Check1.Checked = True
@@ -121,6 +127,11 @@ Public Class OptionsTests
                    Assert.False(File.Exists(Path.Combine(Diary.Folder, "Data/ALICE.DAT")))
                    Assert.Equal({"pw2"}, Query("Accounts.mdb", "SELECT DDpass FROM DDAcc WHERE DDuser='ALICE2'").ToArray())
                    Assert.Equal({"pw2"}, Query("ALICE2.DAT", "SELECT profpage FROM DDPro WHERE proflist='ASKEOasd23asd'").ToArray())
+                   ' The account's reminder goes with it.
+                   R = DigitalDiary.My.MyProject.Forms.Reminder
+                   R.Show()
+                   Assert.Equal(New Object() {"Bins"}, R.List1.Items.Cast(Of Object).ToArray())
+                   R.Close()
 
                    Dim Backup As String = Path.Combine(Diary.Folder, "alice.DDB")
                    Pick(SfileDia, Backup)

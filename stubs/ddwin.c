@@ -4,16 +4,18 @@
  * user32.dll, user32, shell32.dll and Gdi32 to it with <dllmap>.
  *   EnumWindows / GetWindowTextA: the X display's top-level windows (children of
  *     the root; under a window manager, the program window that each frame holds,
- *     the one with WM_STATE); hWnd is the X window id, the text _NET_WM_NAME or WM_NAME.
+ *     the one with WM_STATE, as libXmu's XmuClientWindow finds it); hWnd is the X window id,
+ *     the text _NET_WM_NAME or WM_NAME.
  *   SHGetFileInfo (SHGFI_ICON): the file (its names' case ignored, as on Windows)
  *     loaded by libgdiplus, scaled to 32x32 (16x16 with SHGFI_SMALLICON); hIcon is
  *     the libgdiplus image pointer.
  *   GetIconInfo: hbmColor is a clone of that image; DestroyIcon disposes one.
  *   CreateDC / GetDeviceCaps / DeleteDC: a dummy DC of 32 bits and 1 plane.
- * Build: gcc -shared -fPIC -O2 -o libddwin.so ddwin.c -lX11 -ldl
+ * Build: gcc -shared -fPIC -O2 -o libddwin.so ddwin.c -lX11 -lXmu -ldl
  */
 #include <X11/Xlib.h>
 #include <X11/Xatom.h>
+#include <X11/Xmu/WinUtil.h>
 #include <dirent.h>
 #include <dlfcn.h>
 #include <iconv.h>
@@ -34,45 +36,19 @@ static Display *display(void)
 
 static int ignore_x_error(Display *d, XErrorEvent *e) { (void)d; (void)e; return 0; }
 
-/* the window with WM_STATE (a program window a window manager holds) at or below w, or 0 */
-static Window client_window(Display *dpy, Window w, Atom wm_state, int depth)
-{
-    Atom type = None;
-    int format;
-    unsigned long count, after;
-    unsigned char *data = NULL;
-    Window root, parent, *children = NULL, found = 0;
-    unsigned int n = 0;
-    XGetWindowProperty(dpy, w, wm_state, 0, 0, False, AnyPropertyType, &type, &format, &count, &after, &data);
-    if (data)
-        XFree(data);
-    if (type != None)
-        return w;
-    if (depth > 0 && XQueryTree(dpy, w, &root, &parent, &children, &n))
-        for (unsigned int i = 0; i < n && !found; i++)
-            found = client_window(dpy, children[i], wm_state, depth - 1);
-    if (children)
-        XFree(children);
-    return found;
-}
-
 /* calls back with each child of the root window, or the program window its frame holds,
    until the callback returns 0 */
 int EnumWindows(EnumWindowsProc callback, int lParam)
 {
     Display *dpy = display();
-    Window root, parent, *children = NULL, client;
+    Window root, parent, *children = NULL;
     unsigned int n = 0;
     if (!dpy || !XQueryTree(dpy, DefaultRootWindow(dpy), &root, &parent, &children, &n))
         return 1;
     /* a window may go while it is looked into: ignore X errors meanwhile */
     XErrorHandler old = XSetErrorHandler(ignore_x_error);
-    Atom wm_state = XInternAtom(dpy, "WM_STATE", False);
-    for (unsigned int i = 0; i < n; i++) {
-        client = client_window(dpy, children[i], wm_state, 2);
-        if (!callback((int)(client ? client : children[i]), lParam))
-            break;
-    }
+    for (unsigned int i = 0; i < n && callback((int)XmuClientWindow(dpy, children[i]), lParam); i++)
+        ;
     XSync(dpy, False);
     XSetErrorHandler(old);
     if (children)
